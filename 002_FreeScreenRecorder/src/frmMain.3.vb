@@ -265,7 +265,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub p_eventClose()
+    Private Sub p_eventClose() Handles p.eventClose
         closedByUserClick = True
     End Sub
 

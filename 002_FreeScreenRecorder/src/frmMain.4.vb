@@ -659,7 +659,7 @@ Capture:
 
 #Region "Resize Window"
 
-    Private Sub btnResize_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnResize_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResize.MouseDown
         ReleaseCapture()
         ' Mouse capture is released first so the system can take the mouse for its sizing loop.
         SendMessage(Me.Handle, WM_SYSCOMMAND, 61448, 0)
@@ -740,7 +740,7 @@ Capture:
         OperateListview.Play()
     End Sub
 
-    Private Sub cmsListview_Opening(ByVal sender As Object, ByVal e As CancelEventArgs)
+    Private Sub cmsListview_Opening(ByVal sender As Object, ByVal e As CancelEventArgs) Handles cmsListview.Opening
         With lvRecodList
             menuConvert.Enabled = (.SelectedItems.Count > 0)
             menuPlay.Enabled = (.SelectedItems.Count > 0)
@@ -762,7 +762,7 @@ Capture:
     ''' Same three-way toggle as the start button, but a running recording pauses here instead of
     ''' stopping.
     ''' </summary>
-    Private Sub menuPause_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub menuPause_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuPause.Click
         Select Case ScreenRecording.Status
             Case recordingStatus.Paused
                 'resume
@@ -776,24 +776,24 @@ Capture:
         End Select
     End Sub
 
-    Private Sub menuStop_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub menuStop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuStop.Click
         'stop
         StopRecording()
     End Sub
 
-    Private Sub menuOpenMainWindow_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub menuOpenMainWindow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuOpenMainWindow.Click
         AppActive()
     End Sub
 
-    Private Sub menuShowRecordingToolbar_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub menuShowRecordingToolbar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuShowRecordingToolbar.Click
         ScreenRecording.ShowControlBar()
     End Sub
 
-    Private Sub menuExit_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub menuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuExit.Click
         Me.Close()
     End Sub
 
-    Private Sub cmsTray_Opening(ByVal sender As Object, ByVal e As CancelEventArgs)
+    Private Sub cmsTray_Opening(ByVal sender As Object, ByVal e As CancelEventArgs) Handles cmsTray.Opening
         menuExit.Text = Lang.commExit
         ' Labels are set each time the menu opens, so language changes apply without rebuilding
         ' it.

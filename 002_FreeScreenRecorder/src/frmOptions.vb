@@ -280,11 +280,11 @@ Public Class frmOptions
     Private Sub cbEnableHotKey_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbEnableHotKey.CheckedChanged
         gHotkey.Enabled = cbEnableHotKey.Checked
     End Sub
-    Private Sub cbAudioRepeater_Buffers_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbAudioRepeater_Buffers_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSyncBuffers.ValueChanged
         If init Then Return
         Config.generalAudioRepeaterBuffers = Convert.ToInt32(nudSyncBuffers.Value)
     End Sub
-    Private Sub nudAudioRepeater_TotalBuffer_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudAudioRepeater_TotalBuffer_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSyncTotalBuffer.ValueChanged
         If init Then Return
         Config.generalAudioRepeaterTotalBuffer = Convert.ToInt32(nudSyncTotalBuffer.Value)
     End Sub
