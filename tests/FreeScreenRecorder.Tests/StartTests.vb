@@ -1,30 +1,59 @@
 ''' <summary>The start of the program, its settings and the language switch.</summary>
 Public Class StartTests
-    Private Shared Function StartMain() As frmMain
-        Install.VirtualSoundCard.Install()
-        Ui.Answer(Function(f) TypeOf f Is frmTrialReminder, DialogResult.Cancel)
-        Dim main As New frmMain
-        main.Show()
-        Ui.Pump(1.5)
-        Return main
-    End Function
-
     <Fact>
     Public Sub StartShowsTheWindowWithLangTextsAndTheSavedList()
         Ui.Run(Sub()
-                   Config.appLanguage = "English"
-                   Dim kept As String = Path.Combine(Ui.Root, "kept.avi")
-                   File.WriteAllText(kept, "x")
-                   RecordList.Lists = New List(Of RecordList.listInfo) From {New RecordList.listInfo With {.file = kept, .duration = 65, .size = 1}}
-                   RecordList.Save()
-                   Dim main As frmMain = StartMain()
+                   Dim main As frmMain = Ui.Main()
                    Assert.True(main.Visible)
-                   Assert.Equal(Lang.commRecord, main.toolRecord.Text)
                    Assert.Equal("Record", main.toolRecord.Text)
-                   Assert.Equal(1, main.lvRecodList.Items.Count)
-                   Assert.Equal("kept.avi", main.lvRecodList.Items(0).Text)
-                   Assert.Equal("00:01:05", main.lvRecodList.Items(0).SubItems(1).Text)
-                   main.Dispose()
+                   Assert.Equal("Ready", main.lblReadyInfo.Text)
+                   Dim names = main.lvRecodList.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToList()
+                   ' The entry whose file is gone was dropped.
+                   Assert.Contains("kept.avi", names)
+                   Assert.DoesNotContain("gone.avi", names)
+                   Dim kept As ListViewItem = main.lvRecodList.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "kept.avi")
+                   Assert.Equal("00:01:05", kept.SubItems(1).Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConfigIsSavedAndReadBack()
+        Config.appLanguage = "French"
+        Config.recAroundMouseSize = New Size(800, 600)
+        Config.recCaptureAreaType = ScreenRecording.recordingAreaType.FullScreen
+        Config.hotkeyEnabled = False
+        Config.recVideoFrameRate = "30"
+        Config.SaveConfig()
+        Config.appLanguage = "English"
+        Config.recAroundMouseSize = Size.Empty
+        Config.recCaptureAreaType = ScreenRecording.recordingAreaType.Region
+        Config.hotkeyEnabled = True
+        Config.recVideoFrameRate = "24"
+        Config.ReadConfig()
+        Assert.Equal("French", Config.appLanguage)
+        Assert.Equal(New Size(800, 600), Config.recAroundMouseSize)
+        Assert.Equal(ScreenRecording.recordingAreaType.FullScreen, Config.recCaptureAreaType)
+        Assert.False(Config.hotkeyEnabled)
+        Assert.Equal("30", Config.recVideoFrameRate)
+        Config.appLanguage = "English"
+        Config.hotkeyEnabled = True
+        Config.recVideoFrameRate = "24"
+        Config.SaveConfig()
+    End Sub
+
+    <Fact>
+    Public Sub PickingFrenchRelabelsTheWindow()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.Main()
+                   Dim items = main.toolLanguage.DropDownItems.Cast(Of ToolStripMenuItem)().ToList()
+                   Assert.Equal({"English", "Français"}, items.Select(Function(i) i.Text).ToArray())
+                   items(1).PerformClick()
+                   Assert.Equal("French", Config.appLanguage)
+                   Assert.Equal("Enregistrer", main.toolRecord.Text)
+                   Assert.Equal("Prêt", main.lblReadyInfo.Text)
+                   Assert.True(items(1).Checked)
+                   items(0).PerformClick()
+                   Assert.Equal("Record", main.toolRecord.Text)
                End Sub)
     End Sub
 End Class

@@ -37,6 +37,34 @@ Public Class Ui
         loopForm = form
     End Sub
 
+    Private Shared _main As frmMain
+
+    ''' <summary>
+    ''' The one main window of the test run, started as the program starts it (the sound card
+    ''' installed, the trial reminder answered) over a saved list holding kept.avi and a file that is
+    ''' gone. Like the program, a run has one main window: its handlers stay on Shared events.
+    ''' </summary>
+    Public Shared Function Main() As frmMain
+        If _main IsNot Nothing Then
+            _main.Show()
+            Return _main
+        End If
+        Config.appLanguage = "English"
+        Config.SaveConfig()
+        Dim kept As String = Path.Combine(Root, "kept.avi")
+        File.WriteAllText(kept, "x")
+        RecordList.Lists = New List(Of RecordList.listInfo) From {
+            New RecordList.listInfo With {.file = kept, .duration = 65, .size = 1},
+            New RecordList.listInfo With {.file = Path.Combine(Root, "gone.avi"), .duration = 1, .size = 1}}
+        RecordList.Save()
+        Install.VirtualSoundCard.Install()
+        Answer(Function(f) TypeOf f Is frmTrialReminder, DialogResult.Cancel)
+        _main = New frmMain
+        _main.Show()
+        Pump(1.5)
+        Return _main
+    End Function
+
     ''' <summary>Runs body on the UI thread; what it throws is thrown here.</summary>
     Public Shared Sub Run(ByVal body As Action)
         Dim err As ExceptionDispatchInfo = Nothing
