@@ -33,6 +33,7 @@ Partial Public Class frmMain
         Try
 
             'unregister event
+            RemoveHandler eventUnregTimeOut, AddressOf ScreenRecordingUnregTimeOut
             AddHandler eventUnregTimeOut, AddressOf ScreenRecordingUnregTimeOut
 
             'pause / resume / start

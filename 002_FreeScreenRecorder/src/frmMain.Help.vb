@@ -119,6 +119,27 @@ Partial Public Class frmMain
         Config.locationMainWindow = String.Format("{0},{1},{2},{3}", Me.Location.X, Me.Location.Y, Me.Size.Width, Me.Size.Height)
     End Sub
 
+    ''' <summary>
+    ''' Under Mono, a change of ShowInTaskbar (AppHide, AppActive) recreates the window, and the next
+    ''' Show raises Load again: AppLoad runs for the first Load only.
+    ''' </summary>
+    Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        RemoveHandler Me.Load, AddressOf AppLoad
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono, the window recreated while hidden (AppHide) is put on the screen unpainted;
+    ''' showing and hiding it once takes it off again.
+    ''' </summary>
+    Private Sub frmMain_HandleCreated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.HandleCreated
+        If Me.Visible OrElse Me.ShowInTaskbar Then Return
+        BeginInvoke(New Action(Sub()
+                                   If Me.Visible Then Return
+                                   Me.Visible = True
+                                   Me.Visible = False
+                               End Sub))
+    End Sub
+
 #End Region
 
 End Class

@@ -19,6 +19,7 @@ Partial Public Class frmMain
         toolRecord.DropDown.Enabled = False
         toolRecord.Image = My.Resources.stopRecording2
         toolRecord.Text = Lang.btnStopRecording
+        ResizeWindow()
         timerRecording.Enabled = True
         timerRecording_Tick(Nothing, Nothing)
     End Sub

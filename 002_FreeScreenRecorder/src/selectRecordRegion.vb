@@ -67,8 +67,8 @@ Public Class selectRecordRegion
         If e.KeyCode = Keys.Escape Then DialogResult = DialogResult.Cancel
     End Sub
 
-    Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
-        background.Dispose()
-        MyBase.OnFormClosed(e)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then background.Dispose()
+        MyBase.Dispose(disposing)
     End Sub
 End Class

@@ -101,7 +101,7 @@ Public Class Ui
         Dim text As String = Nothing
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(o) o.Visible AndAlso match(o))
+                                   Dim f As Form = Application.OpenForms.Cast(Of Form)().ToList().FirstOrDefault(Function(o) o.Visible AndAlso match(o))
                                    If f Is Nothing Then Return
                                    timer.Stop()
                                    Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
