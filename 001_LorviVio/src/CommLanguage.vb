@@ -51,7 +51,7 @@ Public Class CommLanguage
             Case "ChineseSimplified" : Return "hk"
             Case "ChineseTraditional" : Return "tw"
             Case "Czech" : Return "cz"
-            Case "Danish" : Return "da"
+            Case "Danish" : Return "dk"
             Case "Finnish" : Return "fi"
             Case "Greek" : Return "gr"
             Case "Hungarian" : Return "hu"
