@@ -10,7 +10,7 @@ Public Class frmOptionsCursor
 
     Public Sub New()
         FormBorderStyle = FormBorderStyle.FixedDialog
-        StartPosition = FormStartPosition.CenterParent
+        StartPosition = FormStartPosition.CenterScreen
         MaximizeBox = False
         MinimizeBox = False
         ClientSize = New Size(322, 86)

@@ -60,14 +60,13 @@ Public Class RecordingTests
                    Quiet()
                    Using marker As Form = ShowColor(New Rectangle(100, 100, 240, 200), Color.Lime)
                        ' Region: the selection is dragged inside the green window.
-                       Ui.Answer(Function(f)
-                                     If Not TypeOf f Is selectRecordRegion Then Return False
+                       Ui.Handle(Function(f) TypeOf f Is selectRecordRegion,
+                                 Sub(f)
                                      Dim drag = Sub(name As String, x As Integer, y As Integer) f.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
                                      drag("OnMouseDown", 120, 110)
                                      drag("OnMouseMove", 220, 190)
                                      drag("OnMouseUp", 220, 190)
-                                     Return False
-                                 End Function, DialogResult.None)
+                                 End Sub)
                        main.toolRegion.PerformClick()
                        CheckVideo(RecordFor(main, 1.5), New Size(100, 80), New Point(50, 40))
 

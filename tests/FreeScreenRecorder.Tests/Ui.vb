@@ -94,21 +94,28 @@ Public Class Ui
     End Sub
 
     ''' <summary>
-    ''' Closes the next dialog that match finds open with result, from a timer, as modal dialogs
-    ''' run their own message loop. Returns the text of the dialog it closed, once it has.
+    ''' Runs action once on the next visible form that match picks, from a timer, as modal dialogs
+    ''' run their own message loop.
     ''' </summary>
-    Public Shared Function Answer(ByVal match As Func(Of Form, Boolean), ByVal result As DialogResult) As Func(Of String)
-        Dim text As String = Nothing
+    Public Shared Sub Handle(ByVal match As Func(Of Form, Boolean), ByVal action As Action(Of Form))
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    Dim f As Form = Application.OpenForms.Cast(Of Form)().ToList().FirstOrDefault(Function(o) o.Visible AndAlso match(o))
                                    If f Is Nothing Then Return
                                    timer.Stop()
-                                   Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                   text = If(field Is Nothing, f.Text, CStr(field.GetValue(f)))
-                                   f.DialogResult = result
+                                   action(f)
                                End Sub
         timer.Start()
+    End Sub
+
+    ''' <summary>Closes the next dialog that match picks with result; the Func gives its text once it has.</summary>
+    Public Shared Function Answer(ByVal match As Func(Of Form, Boolean), ByVal result As DialogResult) As Func(Of String)
+        Dim text As String = Nothing
+        Handle(match, Sub(f)
+                          Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                          text = If(field Is Nothing, f.Text, CStr(field.GetValue(f)))
+                          f.DialogResult = result
+                      End Sub)
         Return Function() text
     End Function
 
