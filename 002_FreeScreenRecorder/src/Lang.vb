@@ -23,6 +23,7 @@ Public Class Lang
     Public Shared recordAudioRepeaterTips, recordVirtualSoundNotInstalled As String
     Public Shared scheduleAtTimeEveryDay, scheduleCreateScheduleTask, scheduleRecordCustomArea, scheduleRecordFullScreen, scheduleRecordOnlyAudio, scheduleRepeatStopAtCount, scheduleRepeatStopManually, scheduleWeeks As String
     Public Shared scheduleWeeksOn As String
+    Public Shared scheduleTaskName, scheduleStartTime, scheduleDaily, scheduleRepeat, scheduleShutdown, btnAdd, btnChange As String
     Public Shared upAPIKey, upLatestVersion, upOpenPageAfterUpload, upPassword, upUpload, upUploadPrepare, upUploadPrepare1, upUploadPrepare2 As String
     Public Shared upUploadPrepare3, upUploadToYouTube, upUserName As String
     Public Shared tipsFullScreen, tipsHotkey, tipsDontShowAgain, trialReminder, installInstalling, optionsMouseHighlight As String
