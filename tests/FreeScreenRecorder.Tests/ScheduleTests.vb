@@ -1,8 +1,9 @@
 ''' <summary>Scheduled recording tasks: their dialog, the status line, the timers and the next-start rule.</summary>
 Public Class ScheduleTests
-    Private Shared Function StartMain() As frmMain
+    Private Shared Function StartMain(Optional ByVal minimize As Boolean = False) As frmMain
         Install.VirtualSoundCard.Install()
-        Config.generalMinimizeWhenRecording = False
+        ' Minimized, the window is hidden while recording and shown again after.
+        Config.generalMinimizeWhenRecording = minimize
         ScheduleTasks.Tasks.Clear()
         ScheduleTasks.SaveTask()
         ' A disposed frmMain of an earlier test still handles LanguageChanged, and throws there into the new one's AppLoad.
@@ -45,7 +46,7 @@ Public Class ScheduleTests
     <Fact>
     Public Sub DueTaskRecordsForItsDurationAndIsListed()
         Ui.Run(Sub()
-                   Dim main As frmMain = StartMain()
+                   Dim main As frmMain = StartMain(True)
                    Dim seen As New List(Of ScreenRecording.recordingStatus)
                    Dim watch As New Timer With {.Interval = 100}
                    AddHandler watch.Tick, Sub() If seen.Count = 0 OrElse seen.Last() <> ScreenRecording.Status Then seen.Add(ScreenRecording.Status)
@@ -54,7 +55,9 @@ Public Class ScheduleTests
                    Assert.StartsWith("Soon: ", main.llScheduleTaskInfo.Text)
                    Assert.Contains("<name>Soon</name>", File.ReadAllText(ScheduleTasks.fileTasks))
                    Assert.True(Ui.WaitFor(Function() seen.Count >= 3, 10))
+                   Ui.Pump(1.5)
                    watch.Stop()
+                   Assert.True(main.Visible)
                    Assert.Equal({ScreenRecording.recordingStatus.Stopped, ScreenRecording.recordingStatus.Started, ScreenRecording.recordingStatus.Stopped}, seen.ToArray())
                    Assert.InRange(ScreenRecording.Duration, 1, 4)
                    Assert.Contains(RecordList.Lists, Function(l) l.file = ScreenRecording.currentRecordingFile)
