@@ -119,12 +119,17 @@ Partial Public Class frmMain
         Config.locationMainWindow = String.Format("{0},{1},{2},{3}", Me.Location.X, Me.Location.Y, Me.Size.Width, Me.Size.Height)
     End Sub
 
+    Private loadedOnce As Boolean = False
+
     ''' <summary>
-    ''' Under Mono, a change of ShowInTaskbar (AppHide, AppActive) recreates the window, and the next
-    ''' Show raises Load again: AppLoad runs for the first Load only.
+    ''' Raises Load once, as Windows does. Mono raises it again when a changed ShowInTaskbar (AppHide,
+    ''' AppActive) makes the window anew; AppLoad would then run twice, adding its handlers again and
+    ''' reloading the schedule tasks under a running one.
     ''' </summary>
-    Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
-        RemoveHandler Me.Load, AddressOf AppLoad
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        If loadedOnce Then Return
+        loadedOnce = True
+        MyBase.OnLoad(e)
     End Sub
 
     ''' <summary>

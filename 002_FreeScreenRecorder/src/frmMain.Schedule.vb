@@ -1,18 +1,5 @@
 Partial Public Class frmMain
 
-    Private loadedOnce As Boolean = False
-
-    ''' <summary>
-    ''' Raises Load once, as Windows does. Mono raises it again when a changed ShowInTaskbar (AppHide,
-    ''' AppActive) makes the window anew; AppLoad would then run twice, adding its handlers again and
-    ''' reloading the schedule tasks under a running one.
-    ''' </summary>
-    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-        If loadedOnce Then Return
-        loadedOnce = True
-        MyBase.OnLoad(e)
-    End Sub
-
 #Region "Schedule tasks"
 
     Private Sub ToolCreateScheduleRecordTaskClick(ByVal sender As Object, ByVal e As EventArgs)

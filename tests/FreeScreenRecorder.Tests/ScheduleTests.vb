@@ -1,18 +1,12 @@
 ''' <summary>Scheduled recording tasks: their dialog, the status line, the timers and the next-start rule.</summary>
 Public Class ScheduleTests
     Private Shared Function StartMain(Optional ByVal minimize As Boolean = False) As frmMain
-        Install.VirtualSoundCard.Install()
         ' Minimized, the window is hidden while recording and shown again after.
+        RecordingTests.Quiet()
         Config.generalMinimizeWhenRecording = minimize
         ScheduleTasks.Tasks.Clear()
         ScheduleTasks.SaveTask()
-        ' A disposed frmMain of an earlier test still handles LanguageChanged, and throws there into the new one's AppLoad.
-        GetType(Lang).GetField("LanguageChangedEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
-        Ui.Answer(Function(f) TypeOf f Is frmTrialReminder, DialogResult.Cancel)
-        Dim main As New frmMain
-        main.Show()
-        Ui.Pump(1.5)
-        Return main
+        Return Ui.Main()
     End Function
 
     ''' <summary>Opens the dialog from the Tools menu, runs act in it, then closes it with OK.</summary>
@@ -64,7 +58,6 @@ Public Class ScheduleTests
                    Assert.Empty(ScheduleTasks.Tasks)
                    Assert.DoesNotContain("Soon", File.ReadAllText(ScheduleTasks.fileTasks))
                    Assert.Equal(Lang.scheduleCreateScheduleTask, main.llScheduleTaskInfo.Text)
-                   main.Dispose()
                End Sub)
     End Sub
 
@@ -81,7 +74,6 @@ Public Class ScheduleTests
                    Ui.Pump(2.5)
                    Assert.Equal(ScreenRecording.recordingStatus.Stopped, ScreenRecording.Status)
                    Assert.Empty(ScheduleTasks.Tasks)
-                   main.Dispose()
                End Sub)
     End Sub
 
@@ -112,7 +104,6 @@ Public Class ScheduleTests
                                   End Sub)
                    ScheduleTasks.LoadTask()
                    Assert.Empty(ScheduleTasks.Tasks)
-                   main.Dispose()
                End Sub)
     End Sub
 
