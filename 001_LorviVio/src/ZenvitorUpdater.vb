@@ -10,7 +10,8 @@ Imports System.Xml
 ''' <summary>
 ''' The maker's updater. The update feed is plain XML:
 ''' &lt;update&gt;&lt;version&gt;1.4.7&lt;/version&gt;&lt;url&gt;download page&lt;/url&gt;&lt;note&gt;what is new&lt;/note&gt;&lt;/update&gt;.
-''' The news feed (CommProduct.getNewsUrl) is an HTML page shown in the program's news box.
+''' The news feed (CommProduct.getNewsUrl) is an HTML page shown in the program's news box. An
+''' "updateFeed=address" line in the program's config file reads the update feed from there instead.
 ''' </summary>
 Public Class ZenvitorUpdater
     Public Class UpdateInfo
@@ -31,6 +32,7 @@ Public Class ZenvitorUpdater
     Private Shared appName As String = ""
     Private Shared appIcon As Icon
     Private Shared urlUpdate As String = ""
+    Private Shared configFile As String = ""
 
     ''' <summary>
     ''' Checks for a newer version in the background and, unless the config file says
@@ -41,10 +43,11 @@ Public Class ZenvitorUpdater
         ZenvitorUpdater.appName = appName
         ZenvitorUpdater.appIcon = icon
         ZenvitorUpdater.urlUpdate = urlUpdate
+        ZenvitorUpdater.configFile = configFile
         CurrentLanguage = language
         LangLatestVerion = latestVersionText
         CurrentVersion = Assembly.GetCallingAssembly().GetName().Version
-        Dim showNews As Boolean = Not (File.Exists(configFile) AndAlso File.ReadAllLines(configFile).Contains("appShowLatestNews=False"))
+        Dim showNews As Boolean = ConfigValue("appShowLatestNews") <> "False"
         Dim newsUrl As String = CommProduct.getNewsUrl(appName)
         ThreadPool.QueueUserWorkItem(Sub()
                                          Try
@@ -69,11 +72,18 @@ Public Class ZenvitorUpdater
                                      End Sub)
     End Sub
 
-    ''' <summary>Reads the update feed at the address InitAutoUpdate was given.</summary>
+    ''' <summary>A "name=value" line of the program's config file; "" when there is none.</summary>
+    Private Shared Function ConfigValue(ByVal name As String) As String
+        If Not File.Exists(configFile) Then Return ""
+        Return (From line In File.ReadAllLines(configFile) Where line.StartsWith(name & "=") Select line.Substring(name.Length + 1)).FirstOrDefault()
+    End Function
+
+    ''' <summary>Reads the update feed at the address InitAutoUpdate was given, or the config file's updateFeed.</summary>
     Public Shared Function CheckForUpdates() As UpdateInfo
         Dim doc As New XmlDocument
+        Dim feed As String = ConfigValue("updateFeed")
         Using wc As New WebClient With {.Encoding = System.Text.Encoding.UTF8}
-            doc.LoadXml(wc.DownloadString(urlUpdate))
+            doc.LoadXml(wc.DownloadString(If(String.IsNullOrEmpty(feed), urlUpdate, feed)))
         End Using
         Dim info As New UpdateInfo With {
             .Version = New Version(doc.SelectSingleNode("/update/version").InnerText.Trim()),

@@ -29,6 +29,8 @@ Public Class Config
     Public Shared appCloseToTray As Boolean = False
     Public Shared appExitConfirm As Boolean = False
     Public Shared appShowLatestNews As Boolean = True
+    ''' <summary>Address of the update feed, read by the updater; empty for the maker's.</summary>
+    Public Shared updateFeed As String = ""
     ''' <summary>"X,Y,Width,Height" of the main window when the program last ended.</summary>
     Public Shared locationMainWindow As String = ""
 
