@@ -64,4 +64,22 @@ Public Class OptionsTests
                    End Try
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ZoomHotkeysZoomARunningRecordingAndKeepTheFrameSize()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.Main()
+                   RecordingTests.Quiet()
+                   main.toolFullScreen.PerformClick()
+                   Assert.Equal(1.0F, ScreenRecording.ScreenCapturer.Zoom)
+                   PressKeys(main, "ctrl+shift+Up ctrl+shift+Up ctrl+shift+Down")
+                   Assert.True(Ui.WaitFor(Function() ScreenRecording.ScreenCapturer.Zoom = 1.25F, 5))
+                   PressKeys(main, "ctrl+shift+Down ctrl+shift+Down")
+                   Assert.True(Ui.WaitFor(Function() ScreenRecording.ScreenCapturer.Zoom = 1.0F, 5))
+                   main.toolRecord.PerformButtonClick()
+                   Dim frame As Bitmap = Nothing
+                   RecordingTests.ReadAvi(ScreenRecording.currentRecordingFile, frame)
+                   Assert.Equal(Screen.PrimaryScreen.Bounds.Size, frame.Size)
+               End Sub)
+    End Sub
 End Class
