@@ -34,13 +34,13 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    ''' <summary>Shows the upload settings on the tab of type; OK saves them. True after OK.</summary>
+    ''' <summary>Shows the upload settings on the tab of type and keeps them; True when type's settings are there.</summary>
     Private Function ShowUploadSettings(ByVal type As UploadType) As Boolean
         Using f As New frmUploadSettings With {.InitTab = type}
-            If f.ShowDialog(Me) <> DialogResult.OK Then Return False
+            f.ShowDialog(Me)
         End Using
         Config.SaveConfig()
-        Return True
+        Return Uploader.HasSettings(type)
     End Function
 
     ''' <summary>

@@ -102,7 +102,7 @@ Public Class UploadTests
     End Sub
 
     <Fact>
-    Public Sub YouTubeRefusesWithoutAnApiKeyAndOtherwiseShowsTheVideoIdAndOpensItsPage()
+    Public Sub YouTubeIsRefusedWithoutAnApiKeyAndOtherwiseShowsTheVideoIdAndOpensItsPage()
         Ui.Run(Sub()
                    VideoUploader.Settings.YouTubeUserName = "me"
                    VideoUploader.Settings.YouTubePassword = Pass
@@ -110,13 +110,14 @@ Public Class UploadTests
                    VideoUploader.Settings.YouTubeOpenVideoPage = True
                    Dim file As String = Nothing
                    Dim main As frmMain = MainWithRecording(file)
-                   ' The key is missing, so the settings open; OK without one tries and is refused.
-                   Dim settings = Ui.Answer(Function(f) TypeOf f Is frmUploadSettings, DialogResult.OK)
-                   Dim message = Ui.AnswerMessageBox(DialogResult.OK)
+                   ' The key is missing: the settings open, and left without one nothing is uploaded.
+                   Dim settings = Ui.Answer(Function(f) TypeOf f Is frmUploadSettings, DialogResult.Cancel)
+                   Dim before As Integer = Ui.Opened().Length
                    main.toolUploadToYouTube.PerformClick()
-                   Assert.True(Ui.WaitFor(Function() message() IsNot Nothing))
-                   Assert.NotNull(settings())
-                   Assert.Contains("API key", message())
+                   Assert.True(Ui.WaitFor(Function() settings() IsNot Nothing))
+                   Ui.Pump(1)
+                   Assert.Equal(before, Ui.Opened().Length)
+                   Assert.DoesNotContain(Path.GetFileName(file), main.lblReadyInfo.Text)
 
                    VideoUploader.Settings.YouTubeAPIKey = "key"
                    Dim opened As Integer = Ui.Opened().Length
