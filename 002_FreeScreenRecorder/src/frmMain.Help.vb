@@ -124,10 +124,15 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Raises Load once, as Windows does. Mono raises it again when a changed ShowInTaskbar (AppHide,
     ''' AppActive) makes the window anew; AppLoad would then run twice, adding its handlers again and
-    ''' reloading the schedule tasks under a running one.
+    ''' reloading the schedule tasks under a running one. The list made anew loses its column header
+    ''' until it is updated.
     ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-        If loadedOnce Then Return
+        If loadedOnce Then
+            lvRecodList.BeginUpdate()
+            lvRecodList.EndUpdate()
+            Return
+        End If
         loadedOnce = True
         MyBase.OnLoad(e)
     End Sub
