@@ -196,6 +196,11 @@ Public Class ScreenRecording
         RaiseEvent eventRecording()
     End Sub
 
+    ''' <summary>Resumes a paused recording, or pauses a running one.</summary>
+    Public Shared Sub PauseOrResumeRecording()
+        If _Status = recordingStatus.Paused Then ResumeRecording() Else PauseRecording()
+    End Sub
+
     ''' <summary>Ends the file and raises eventStopped; does nothing while stopped.</summary>
     Public Shared Sub StopRecording()
         If _Status = recordingStatus.Stopped Then Return

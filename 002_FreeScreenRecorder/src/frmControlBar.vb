@@ -33,11 +33,7 @@ Public Class frmControlBar
     End Sub
 
     Private Sub PauseClick(ByVal sender As Object, ByVal e As EventArgs)
-        If ScreenRecording.Status = ScreenRecording.recordingStatus.Paused Then
-            ScreenRecording.ResumeRecording()
-        Else
-            ScreenRecording.PauseRecording()
-        End If
+        ScreenRecording.PauseOrResumeRecording()
         ShowTime(ScreenRecording.Duration)
     End Sub
 End Class

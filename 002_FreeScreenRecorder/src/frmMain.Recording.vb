@@ -119,11 +119,7 @@ Partial Public Class frmMain
                 Case Var.hotkeyType.RecordingStart
                     If ScreenRecording.Status <> ScreenRecording.recordingStatus.Started Then StartRecording()
                 Case Var.hotkeyType.RecordingPauseResume
-                    If ScreenRecording.Status = ScreenRecording.recordingStatus.Started Then
-                        ScreenRecording.PauseRecording()
-                    ElseIf ScreenRecording.Status = ScreenRecording.recordingStatus.Paused Then
-                        ScreenRecording.ResumeRecording()
-                    End If
+                    ScreenRecording.PauseOrResumeRecording()
                 Case Var.hotkeyType.RecordingStop
                     ScreenRecording.StopRecording()
                 Case Var.hotkeyType.RecordingScreen

@@ -23,13 +23,8 @@ Public Class frmRecordingAudio
     End Sub
 
     Private Sub PauseClick(ByVal sender As Object, ByVal e As EventArgs)
-        If ScreenRecording.Status = ScreenRecording.recordingStatus.Paused Then
-            ScreenRecording.ResumeRecording()
-            btnPause.Text = Lang.btnPause
-        Else
-            ScreenRecording.PauseRecording()
-            btnPause.Text = Lang.btnResume
-        End If
+        ScreenRecording.PauseOrResumeRecording()
+        btnPause.Text = If(ScreenRecording.Status = ScreenRecording.recordingStatus.Paused, Lang.btnResume, Lang.btnPause)
     End Sub
 
     Protected Overrides Sub OnFormClosing(ByVal e As FormClosingEventArgs)
