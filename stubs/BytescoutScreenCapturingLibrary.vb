@@ -134,7 +134,7 @@ Namespace BytescoutScreenCapturingLibrary
 
         Private Function CaptureFrame() As Byte()
             Dim area As Rectangle = CaptureArea()
-            Using shot As New Bitmap(area.Width, area.Height), frame As New Bitmap(frameSize.Width, frameSize.Height)
+            Using shot As New Bitmap(area.Width, area.Height)
                 Using g As Graphics = Graphics.FromImage(shot)
                     g.CopyFromScreen(area.Location, Point.Empty, area.Size)
                     If CaptureMouseCursor Then
@@ -147,13 +147,21 @@ Namespace BytescoutScreenCapturingLibrary
                         Cursors.Default.Draw(g, New Rectangle(p, Cursors.Default.Size))
                     End If
                 End Using
-                Using g As Graphics = Graphics.FromImage(frame)
-                    g.DrawImage(shot, New Rectangle(Point.Empty, frameSize))
+                If area.Size = frameSize Then Return Jpeg(shot)
+                ' A zoomed area is scaled to the frame size.
+                Using frame As New Bitmap(frameSize.Width, frameSize.Height)
+                    Using g As Graphics = Graphics.FromImage(frame)
+                        g.DrawImage(shot, New Rectangle(Point.Empty, frameSize))
+                    End Using
+                    Return Jpeg(frame)
                 End Using
-                Using ms As New MemoryStream
-                    frame.Save(ms, ImageFormat.Jpeg)
-                    Return ms.ToArray()
-                End Using
+            End Using
+        End Function
+
+        Private Shared Function Jpeg(ByVal image As Bitmap) As Byte()
+            Using ms As New MemoryStream
+                image.Save(ms, ImageFormat.Jpeg)
+                Return ms.ToArray()
             End Using
         End Function
 
