@@ -197,7 +197,8 @@ Public Class selectScreenshotRegion
         If mouseStatus <> ButtonStatus.LeftDown Then Return
         Dim r As Rectangle = Rectangle.FromLTRB(Math.Min(start.X, e.X), Math.Min(start.Y, e.Y), Math.Max(start.X, e.X), Math.Max(start.Y, e.Y))
         If currentStyle = DrawStyle.None Then
-            selection = r
+            ' A click, or a drag along a straight line, selects nothing.
+            selection = If(r.Width > 0 AndAlso r.Height > 0, r, Rectangle.Empty)
         Else
             Dim o As OperateObject = operates.Last()
             Select Case o.OperateType

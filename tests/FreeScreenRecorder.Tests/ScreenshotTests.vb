@@ -86,11 +86,20 @@ Public Class ScreenshotTests
     End Sub
 
     <Fact>
-    Public Sub EscOrARightClickCancelsAndWritesNothing()
+    Public Sub AClickEscOrARightClickWritesNothing()
         OverPlainForm("cancelled", Sub(main)
                                        Config.screenshotHideMainWindow = True
                                        Dim shot As selectScreenshotRegion = Screenshot(main)
+                                       Dim bar As ToolStrip = shot.Controls.OfType(Of ToolStrip)().Single()
+                                       ' A click, or a drag along a line, selects nothing: no tool bar, and OK keeps waiting.
+                                       Drag(shot, 300, 300, 300, 300)
+                                       Drag(shot, 300, 300, 400, 300)
+                                       Assert.False(bar.Visible)
+                                       Tool(shot, Lang.btnOK).PerformClick()
+                                       Assert.False(shot.IsDisposed)
+                                       Assert.DoesNotContain("btnSave_Click", File.ReadAllText(Path.Combine(Config.UserAppDataPath, "log.txt")))
                                        Drag(shot, 250, 250, 450, 400)
+                                       Assert.True(bar.Visible)
                                        Tool(shot, Lang.editorEllipse).PerformClick()
                                        Drag(shot, 280, 280, 330, 330)
                                        Send(shot, "OnKeyDown", New KeyEventArgs(Keys.Escape))
