@@ -2,7 +2,8 @@
 ' area of the screen (a rectangle, the full screen, or a box of the set size around the cursor)
 ' with Graphics.CopyFromScreen at the set frame rate, optionally draws and highlights the cursor,
 ' and writes the frames as Motion-JPEG in an AVI container, whatever the output file's extension
-' (the real SDK encodes WMV). Pause adds no frames. It records no sound.
+' (the real SDK encodes WMV). The JPEG quality follows the bitrate: each frame is kept near
+' bitrate / FPS. Pause adds no frames. It records no sound.
 Imports System.Drawing.Imaging
 Imports System.Threading
 
@@ -39,6 +40,9 @@ Namespace BytescoutScreenCapturingLibrary
         Public Function GetWMVVideoCodecName(ByVal index As Integer) As String
             Return "Motion JPEG"
         End Function
+        Public Property CurrentWMVVideoCodec As Integer
+        ''' <summary>Bits per second of the video.</summary>
+        Public Property WMVVideoBitrate As Integer = 15000000
 
         Public ReadOnly Property AudioDeviceCount As Integer = 1
         Public ReadOnly Property WMVAudioCodecsCount As Integer = 1
@@ -61,6 +65,7 @@ Namespace BytescoutScreenCapturingLibrary
         Private cursorTimer As System.Windows.Forms.Timer
         Private cursorPosition As Point
         Private frameSize As Size
+        Private quality As Long
 
         ''' <summary>Starts capturing on a thread of its own. Call it on the UI thread, which samples the cursor.</summary>
         Public Sub Run()
@@ -74,6 +79,7 @@ Namespace BytescoutScreenCapturingLibrary
             cursorTimer.Start()
             _LastError = ""
             _FramesWritten = 0
+            quality = 75
             _IsPaused = False
             _IsRunning = True
             clock.Reset()
@@ -158,9 +164,14 @@ Namespace BytescoutScreenCapturingLibrary
             End Using
         End Function
 
-        Private Shared Function Jpeg(ByVal image As Bitmap) As Byte()
-            Using ms As New MemoryStream
-                image.Save(ms, ImageFormat.Jpeg)
+        ''' <summary>Encodes the frame, and moves the quality of the next one toward bitrate / FPS.</summary>
+        Private Function Jpeg(ByVal image As Bitmap) As Byte()
+            Dim codec As ImageCodecInfo = ImageCodecInfo.GetImageEncoders().First(Function(c) c.FormatID = ImageFormat.Jpeg.Guid)
+            Using ms As New MemoryStream, parameters As New EncoderParameters(1)
+                parameters.Param(0) = New EncoderParameter(Encoder.Quality, quality)
+                image.Save(ms, codec, parameters)
+                Dim target As Double = WMVVideoBitrate / 8 / FPS
+                quality = CLng(Math.Max(5, Math.Min(95, quality * Math.Sqrt(target / ms.Length))))
                 Return ms.ToArray()
             End Using
         End Function

@@ -71,8 +71,12 @@ Public Class ScreenRecording
         AddHandler r.VUMeterValueChange, Sub(sender, e) audioLevel = Math.Max(CInt(e.nPeakLeft), CInt(e.nPeakRight))
     End Sub
 
-    ''' <summary>Hands the audio codec and format of the options to the capturer.</summary>
+    ''' <summary>Hands the video codec, the bitrate and the audio codec of the options to the capturer.</summary>
     Public Shared Sub InitScreenRecordingVideoAudioFormat()
+        For i As Integer = 0 To ScreenCapturer.WMVVideoCodecsCount - 1
+            If ScreenCapturer.GetWMVVideoCodecName(i) = Config.recVideoCodec Then ScreenCapturer.CurrentWMVVideoCodec = i
+        Next
+        ScreenCapturer.WMVVideoBitrate = CInt(Val(Config.recVideoBitrate) * 1000)
         If Config.recAudioCodecInt >= 0 AndAlso Config.recAudioCodecInt < ScreenCapturer.WMVAudioCodecsCount Then
             ScreenCapturer.CurrentWMVAudioCodec = Config.recAudioCodecInt
         End If
@@ -121,6 +125,7 @@ Public Class ScreenRecording
             _currentRecordingFile = If(outputFile = "", getAutoName(recordingType.video, True), outputFile)
             Dim fps As Double = Val(Config.recVideoFrameRate)
             ScreenCapturer.FPS = CSng(If(fps > 0, fps, 24))
+            InitScreenRecordingVideoAudioFormat()
             ScreenCapturer.CaptureMouseCursor = Config.mouseEnabled
             ScreenCapturer.HighlightMouseCursor = Config.mouseHighlight
             ScreenCapturer.AudioEnabled = Config.recRecordSound

@@ -20,11 +20,13 @@ Public Class RecordingTests
         Return f
     End Function
 
-    ''' <summary>The frame count of an AVI the capturer wrote, and its first frame.</summary>
-    Public Shared Function ReadAvi(ByVal file As String, ByRef firstFrame As Bitmap) As Integer
+    ''' <summary>The frame count of an AVI the capturer wrote, its first frame and its last (from the index).</summary>
+    Public Shared Function ReadAvi(ByVal file As String, ByRef firstFrame As Bitmap, Optional ByRef lastFrame As Bitmap = Nothing) As Integer
         Dim bytes As Byte() = IO.File.ReadAllBytes(file)
-        Dim i As Integer = Text.Encoding.ASCII.GetString(bytes).IndexOf("00dc", 220)
+        Dim ascii As String = System.Text.Encoding.ASCII.GetString(bytes)
+        Dim i As Integer = ascii.IndexOf("00dc", 220)
         firstFrame = New Bitmap(New MemoryStream(bytes, i + 8, BitConverter.ToInt32(bytes, i + 4)))
+        lastFrame = New Bitmap(New MemoryStream(bytes, ascii.IndexOf("movi") + BitConverter.ToInt32(bytes, bytes.Length - 8) + 8, BitConverter.ToInt32(bytes, bytes.Length - 4)))
         Return BitConverter.ToInt32(bytes, 48)
     End Function
 
@@ -58,6 +60,7 @@ Public Class RecordingTests
         Ui.Run(Sub()
                    Dim main As frmMain = Ui.Main()
                    Quiet()
+                   Config.recShowBoundary = True
                    Using marker As Form = ShowColor(New Rectangle(100, 100, 240, 200), Color.Lime)
                        ' Region: the selection is dragged inside the green window.
                        Ui.Handle(Function(f) TypeOf f Is selectRecordRegion,
@@ -68,7 +71,18 @@ Public Class RecordingTests
                                      drag("OnMouseUp", 220, 190)
                                  End Sub)
                        main.toolRegion.PerformClick()
-                       CheckVideo(RecordFor(main, 1.5), New Size(100, 80), New Point(50, 40))
+                       ' The picture changes inside the border while it is recorded.
+                       Assert.True(Ui.WaitFor(Function() ScreenRecording.Status = ScreenRecording.recordingStatus.Started, 5))
+                       Ui.Pump(0.8)
+                       marker.BackColor = Color.Blue
+                       Dim file As String = RecordFor(main, 0.8)
+                       CheckVideo(file, New Size(100, 80), New Point(50, 40))
+                       Dim first As Bitmap = Nothing, last As Bitmap = Nothing
+                       ReadAvi(file, first, last)
+                       Assert.True(last.GetPixel(50, 40).B > 200 AndAlso last.GetPixel(50, 40).G < 80, last.GetPixel(50, 40).ToString())
+                       Assert.Empty(Application.OpenForms.OfType(Of frmRegionBox)())
+                       Config.recShowBoundary = False
+                       marker.BackColor = Color.Lime
 
                        main.toolFullScreen.PerformClick()
                        CheckVideo(RecordFor(main, 1.5), Screen.PrimaryScreen.Bounds.Size, New Point(200, 180))
@@ -76,6 +90,37 @@ Public Class RecordingTests
                        Cursor.Position = New Point(220, 200)
                        main.toolAroundMouse.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = "320x240").PerformClick()
                        CheckVideo(RecordFor(main, 1.5), New Size(320, 240), New Point(160, 120))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ALowerBitrateGivesASmallerVideoOfTheSamePicture()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.Main()
+                   Quiet()
+                   Dim rnd As New Random(1)
+                   Dim noise As New Bitmap(200, 150)
+                   For x As Integer = 0 To 199
+                       For y As Integer = 0 To 149
+                           noise.SetPixel(x, y, Color.FromArgb(rnd.Next(256), rnd.Next(256), rnd.Next(256)))
+                       Next
+                   Next
+                   Using picture As Form = ShowColor(New Rectangle(300, 300, 200, 150), Color.Black)
+                       picture.BackgroundImage = noise
+                       Dim bytesPerFrame As New List(Of Double)
+                       Try
+                           For Each bitrate As String In {"512", "20000"}
+                               Config.recVideoBitrate = bitrate
+                               main.toolFullScreen.PerformClick()
+                               Dim file As String = RecordFor(main, 1.5)
+                               Dim frame As Bitmap = Nothing
+                               bytesPerFrame.Add(New FileInfo(file).Length / ReadAvi(file, frame))
+                           Next
+                       Finally
+                           Config.recVideoBitrate = "15000"
+                       End Try
+                       Assert.True(bytesPerFrame(0) < bytesPerFrame(1), String.Join(" ", bytesPerFrame))
                    End Using
                End Sub)
     End Sub
