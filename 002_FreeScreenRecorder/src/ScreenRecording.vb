@@ -167,6 +167,9 @@ Public Class ScreenRecording
         Catch ex As Exception
             Tools.log(ex.ToString)
             RaiseEvent eventError(ex.Message)
+        Finally
+            ' A start that failed leaves no empty audio window.
+            If _Status = recordingStatus.Stopped Then owner.Close()
         End Try
     End Sub
 

@@ -40,6 +40,9 @@ Partial Public Class frmMain
     ''' <summary>The webcam window closed: the main window goes back to its idle state.</summary>
     Private Sub eventWebcamWindowClosed()
         UncheckAllMenuItem(toolRecord.DropDownItems)
+        ' LoadRegionConfig adds the sizes and formats again.
+        toolAroundMouse.DropDownItems.Clear()
+        toolOnlyAudio.DropDownItems.Clear()
         LoadRegionConfig()
         lblReadyInfo.Text = Lang.commReady
         AppActive()

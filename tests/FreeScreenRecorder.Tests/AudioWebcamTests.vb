@@ -22,6 +22,17 @@ Public Class AudioWebcamTests
                    Assert.InRange(seconds, 1.8, 2.8)
                    Assert.Equal(IO.Path.GetFileName(file), main.lvRecodList.Items(0).Text)
                    Assert.Equal("00:00:02", main.lvRecodList.Items(0).SubItems(1).Text)
+
+                   ' An output folder that can't be made: the error is shown, and no empty audio window is left.
+                   Dim outFolder As String = Config.recOutputFolder
+                   Config.recOutputFolder = Path.Combine(file, "out")
+                   Try
+                       main.toolOnlyAudio.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = "WAV").PerformClick()
+                       Assert.Empty(Application.OpenForms.OfType(Of frmRecordingAudio)())
+                       Assert.Contains(file, main.lblReadyInfo.Text)
+                   Finally
+                       Config.recOutputFolder = outFolder
+                   End Try
                End Sub)
     End Sub
 
@@ -33,6 +44,7 @@ Public Class AudioWebcamTests
                    Dim closed As Boolean = False
                    Dim onClosed As ScreenRecording.eventWebcamWindowClosedEventHandler = Sub() closed = True
                    AddHandler ScreenRecording.eventWebcamWindowClosed, onClosed
+                   Dim sizes As Integer = main.toolAroundMouse.DropDownItems.Count
                    Try
                        main.toolWebcam.PerformClick()
                        Dim webcam As frmWebcam = ScreenRecording.currentRecordingWebcamWindow
@@ -57,6 +69,7 @@ Public Class AudioWebcamTests
                        Assert.True(closed)
                        Assert.Null(ScreenRecording.currentRecordingWebcamWindow)
                        Assert.Equal(Lang.commReady, main.lblReadyInfo.Text)
+                       Assert.Equal(sizes, main.toolAroundMouse.DropDownItems.Count)
                    Finally
                        RemoveHandler ScreenRecording.eventWebcamWindowClosed, onClosed
                    End Try
