@@ -5,11 +5,20 @@ Imports System.Threading
 ''' </summary>
 Public Class SingleInstance
     Private Shared mutex As Mutex
+    ''' <summary>Locked while the program runs: Mono shares no named mutex between processes.</summary>
+    Private Shared lockFile As IO.FileStream
 
     Public Shared Sub CreateMutex()
         If mutex IsNot Nothing Then Return
         Dim createdNew As Boolean
         mutex = New Mutex(True, "Global\" & App.reportName.Replace(" ", ""), createdNew)
+        Try
+            IO.Directory.CreateDirectory(Config.UserAppDataPath)
+            lockFile = New IO.FileStream(IO.Path.Combine(Config.UserAppDataPath, "running.lock"), IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
+            lockFile.Lock(0, 1)
+        Catch ex As IO.IOException
+            createdNew = False
+        End Try
         If Not createdNew Then
             Tools.log("Another copy is running; this one ends.")
             End

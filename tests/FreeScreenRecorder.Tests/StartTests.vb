@@ -42,6 +42,25 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub ASecondCopyForTheSameUserEndsWhileTheFirstRuns()
+        Ui.Run(Sub()
+                   Ui.Main()
+                   ' The second copy's settings folder is the first one's.
+                   Dim home As String = Path.Combine(Ui.Root, "second")
+                   Directory.CreateDirectory(home)
+                   Process.Start("ln", String.Format("-sfn ""{0}"" ""{1}""", Config.UserAppDataPath, Path.Combine(home, "FreeScreenRecorder"))).WaitForExit()
+                   Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FreeScreenRecorder.exe") & """") With {.UseShellExecute = False}
+                   start.EnvironmentVariables("XDG_CONFIG_HOME") = home
+                   Using second As Process = Process.Start(start)
+                       Dim ended As Boolean = second.WaitForExit(30000)
+                       If Not ended Then second.Kill()
+                       Assert.True(ended)
+                   End Using
+                   Assert.Contains("Another copy is running", File.ReadAllText(Path.Combine(Config.UserAppDataPath, "log.txt")))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PickingFrenchRelabelsTheWindow()
         Ui.Run(Sub()
                    Dim main As frmMain = Ui.Main()
