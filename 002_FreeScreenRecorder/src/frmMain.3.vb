@@ -113,6 +113,7 @@ Partial Public Class frmMain
 
         ZenvitorUpdater.CurrentLanguage = Config.appLanguage
         ZenvitorUpdater.LangLatestVerion = Lang.upLatestVersion
+        ZenvitorUpdater.LangNewVersion = Lang.upNewVersion
         Me.toolUpload.Text = Lang.upUpload
         Me.toolUploadToYouTube.Text = Lang.upUploadToYouTube
         Me.toolUploadSettings.Text = String.Concat(Lang.btnSettings, "...")
@@ -609,8 +610,9 @@ Partial Public Class frmMain
         Try
             Me.Hide()
             ' Hidden from the taskbar too, so the window can be reached only through the tray icon
-            ' until AppActive runs.
-            Me.ShowInTaskbar = False
+            ' until AppActive runs. On X11 a hidden window has no taskbar entry, and Mono would make
+            ' the window anew and leave its old child windows on the screen.
+            If Environment.OSVersion.Platform <> PlatformID.Unix Then Me.ShowInTaskbar = False
         Catch ex As Exception
             Tools.log(ex.ToString)
             Return
@@ -620,7 +622,7 @@ Partial Public Class frmMain
     Private Sub AppActive()
         Try
             If Not Me.IsDisposed Then
-                Me.ShowInTaskbar = True
+                If Environment.OSVersion.Platform <> PlatformID.Unix Then Me.ShowInTaskbar = True
                 Me.Show()
                 Me.Activate()
                 Me.Cursor = System.Windows.Forms.Cursors.Arrow

@@ -80,13 +80,18 @@ Partial Public Class frmMain
 
     ''' <summary>Asks for the e-mail and key and hands them to Reg.</summary>
     Private Sub showRegistration(ByVal sender As Object, ByVal e As EventArgs)
-        Using f As New Form With {.Text = Lang.btnRegister & " - " & App.Name, .FormBorderStyle = FormBorderStyle.FixedDialog, .MaximizeBox = False, .MinimizeBox = False, .StartPosition = FormStartPosition.CenterParent, .ClientSize = New Size(360, 110)}
-            Dim txtEmail As New TextBox With {.Left = 120, .Top = 12, .Width = 228}
-            Dim txtKey As New TextBox With {.Left = 120, .Top = 42, .Width = 228}
-            Dim btnOK As New Button With {.Text = Lang.btnRegister, .Left = 192, .Top = 76, .Width = 75, .DialogResult = DialogResult.OK}
-            Dim btnCancel As New Button With {.Text = Lang.btnCancel, .Left = 273, .Top = 76, .Width = 75, .DialogResult = DialogResult.Cancel}
-            f.Controls.AddRange({New Label With {.Text = Lang.regEmail & ":", .Left = 12, .Top = 15, .Width = 105}, txtEmail,
-                                 New Label With {.Text = Lang.regKey & ":", .Left = 12, .Top = 45, .Width = 105}, txtKey, btnOK, btnCancel})
+        Using f As New Form With {.Text = Lang.btnRegister & " - " & App.Name, .FormBorderStyle = FormBorderStyle.FixedDialog, .MaximizeBox = False, .MinimizeBox = False, .StartPosition = FormStartPosition.CenterParent}
+            ' The labels and the Register button are as wide as their texts; the boxes start after the wider label.
+            Dim lblEmail As New Label With {.Text = Lang.regEmail & ":", .Left = 12, .Top = 15, .AutoSize = True}
+            Dim lblKey As New Label With {.Text = Lang.regKey & ":", .Left = 12, .Top = 45, .AutoSize = True}
+            Dim txtEmail As New TextBox With {.Left = Math.Max(120, Math.Max(lblEmail.PreferredWidth, lblKey.PreferredWidth) + 18), .Top = 12, .Width = 228}
+            Dim txtKey As New TextBox With {.Left = txtEmail.Left, .Top = 42, .Width = 228}
+            Dim btnCancel As New Button With {.Text = Lang.btnCancel, .Left = txtEmail.Right - 75, .Top = 76, .Width = 75, .DialogResult = DialogResult.Cancel}
+            Dim btnOK As New Button With {.Text = Lang.btnRegister, .Top = 76, .DialogResult = DialogResult.OK}
+            btnOK.Width = Math.Max(75, TextRenderer.MeasureText(btnOK.Text, btnOK.Font).Width + 16)
+            btnOK.Left = btnCancel.Left - btnOK.Width - 6
+            f.ClientSize = New Size(txtEmail.Right + 12, 110)
+            f.Controls.AddRange({lblEmail, txtEmail, lblKey, txtKey, btnOK, btnCancel})
             f.AcceptButton = btnOK
             f.CancelButton = btnCancel
             If f.ShowDialog(Me) <> DialogResult.OK Then Return
@@ -117,37 +122,6 @@ Partial Public Class frmMain
     Private Sub AppMove(ByVal sender As Object, ByVal e As EventArgs)
         If Me.WindowState <> FormWindowState.Normal OrElse Not Me.Visible Then Return
         Config.locationMainWindow = String.Format("{0},{1},{2},{3}", Me.Location.X, Me.Location.Y, Me.Size.Width, Me.Size.Height)
-    End Sub
-
-    Private loadedOnce As Boolean = False
-
-    ''' <summary>
-    ''' Raises Load once, as Windows does. Mono raises it again when a changed ShowInTaskbar (AppHide,
-    ''' AppActive) makes the window anew; AppLoad would then run twice, adding its handlers again and
-    ''' reloading the schedule tasks under a running one. The list made anew loses its column header
-    ''' until it is updated.
-    ''' </summary>
-    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-        If loadedOnce Then
-            lvRecodList.BeginUpdate()
-            lvRecodList.EndUpdate()
-            Return
-        End If
-        loadedOnce = True
-        MyBase.OnLoad(e)
-    End Sub
-
-    ''' <summary>
-    ''' Under Mono, the window recreated while hidden (AppHide) is put on the screen unpainted;
-    ''' showing and hiding it once takes it off again.
-    ''' </summary>
-    Private Sub frmMain_HandleCreated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.HandleCreated
-        If Me.Visible OrElse Me.ShowInTaskbar Then Return
-        BeginInvoke(New Action(Sub()
-                                   If Me.Visible Then Return
-                                   Me.Visible = True
-                                   Me.Visible = False
-                               End Sub))
     End Sub
 
 #End Region

@@ -274,7 +274,7 @@ Partial Class frmMain
         'p
         '
         Me.p.BackColor = System.Drawing.Color.White
-        Me.p.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.p.BorderStyle = System.Windows.Forms.BorderStyle.None
         '
         'p.ContainerPanel
         '
@@ -1034,7 +1034,7 @@ Partial Class frmMain
         Me.MinimumSize = New System.Drawing.Size(760, 400)
         Me.Name = "frmMain"
         Me.Padding = New System.Windows.Forms.Padding(1)
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Zenvitor Free Screen Recorder"
         Me.cmsTray.ResumeLayout(False)
         Me.cmsListview.ResumeLayout(False)

@@ -89,12 +89,13 @@ Public Class HelpTests
 
                        Config.appExitConfirm = False
                        Config.appCloseToTray = True
+                       main.Location = New Point(40, 50)
                        ClickClose(main)
                        Assert.False(main.Visible)
-                       Assert.False(main.ShowInTaskbar)
                        main.menuOpenMainWindow.PerformClick()
                        Ui.Pump(0.5)
                        Assert.True(main.Visible)
+                       Assert.Equal(New Point(40, 50), main.Location)
                    Finally
                        Config.appExitConfirm = False
                        Config.appCloseToTray = False
