@@ -83,6 +83,7 @@ Public Class RecordingTests
                        Assert.Empty(Application.OpenForms.OfType(Of frmRegionBox)())
                        Config.recShowBoundary = False
                        marker.BackColor = Color.Lime
+                       Ui.Pump(0.5)
 
                        main.toolFullScreen.PerformClick()
                        CheckVideo(RecordFor(main, 1.5), Screen.PrimaryScreen.Bounds.Size, New Point(200, 180))
