@@ -66,6 +66,7 @@ Namespace BytescoutScreenCapturingLibrary
         Private cursorPosition As Point
         Private frameSize As Size
         Private quality As Long
+        Private Shared ReadOnly jpegCodec As ImageCodecInfo = ImageCodecInfo.GetImageEncoders().First(Function(c) c.FormatID = ImageFormat.Jpeg.Guid)
 
         ''' <summary>Starts capturing on a thread of its own. Call it on the UI thread, which samples the cursor.</summary>
         Public Sub Run()
@@ -166,10 +167,9 @@ Namespace BytescoutScreenCapturingLibrary
 
         ''' <summary>Encodes the frame, and moves the quality of the next one toward bitrate / FPS.</summary>
         Private Function Jpeg(ByVal image As Bitmap) As Byte()
-            Dim codec As ImageCodecInfo = ImageCodecInfo.GetImageEncoders().First(Function(c) c.FormatID = ImageFormat.Jpeg.Guid)
             Using ms As New MemoryStream, parameters As New EncoderParameters(1)
                 parameters.Param(0) = New EncoderParameter(Encoder.Quality, quality)
-                image.Save(ms, codec, parameters)
+                image.Save(ms, jpegCodec, parameters)
                 Dim target As Double = WMVVideoBitrate / 8 / FPS
                 quality = CLng(Math.Max(5, Math.Min(95, quality * Math.Sqrt(target / ms.Length))))
                 Return ms.ToArray()
