@@ -78,7 +78,7 @@ Public Class CommLanguage
                     Case "Spanish" : Return "Foro"
                     Case "PortugueseBrazil", "Portugese" : Return "Fórum"
                     Case "Japanese" : Return "フォーラム"
-                    Case "Dutch", "Nederlands" : Return "Foorumi"
+                    Case "Dutch", "Nederlands" : Return "Forum"
                     Case "ChineseSimplified" : Return "在线论坛"
                     Case "ChineseTraditional" : Return "論壇"
                     Case "Norwegian" : Return "Forum"

@@ -230,7 +230,7 @@ Partial Public Class CommProduct
         Shared Function ShareText(ByVal lang As String) As String
             Select Case lang
                 Case Else
-                    Return "Listen and record radio with " + VideoDownloadCapture.Name(lang)
+                    Return "Download and record online videos with " + VideoDownloadCapture.Name(lang)
             End Select
         End Function
 

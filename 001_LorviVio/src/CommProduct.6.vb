@@ -160,7 +160,7 @@ Partial Public Class CommProduct
                 Case "Finnish", "fi"
                     Return "http://www.zenvitor.fi/ruudunkaappaus-pro"
                 Case "Czech", "cz"
-                    Return "http://www.zenvitor.cz/snimani-obrazovky-zdarma"
+                    Return "http://www.zenvitor.cz/zachyceni-obrazovky-pro"
                 Case "Greek", "gr"
                     Return "http://www.zenvitor.gr/screen-capture-pro"
                 Case Else

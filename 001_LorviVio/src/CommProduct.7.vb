@@ -91,7 +91,7 @@ Partial Public Class CommProduct
                 Case "Swedish", "se" : Return "Zenvitor Phone Manager"
                 Case "Turkish", "tr" : Return "Zenvitor Telefon Yöneticisi"
                 Case "Hungarian", "hu" : Return "Zenvitor Telefon Kezelő"
-                Case "Czech", "cz" : Return "Zenvitor Telefon Kezelő"
+                Case "Czech", "cz" : Return "Zenvitor Správce Telefonu"
                 Case "Norwegian", "no" : Return "Zenvitor Phone Manager"
                 Case "Finnish", "fi" : Return "Zenvitor Phone Manager"
                 Case "Danish", "dk" : Return "Zenvitor Mobiltelefon Manager"

@@ -20,6 +20,15 @@ Public Class LorviVioTests
         Assert.Equal("en", CommLanguage.getLangCode("English"))
     End Sub
 
+    <Fact>
+    Public Sub EachProductHasItsOwnPageAndNameInEveryLanguage()
+        For Each code As String In Codes
+            Assert.NotEqual(CommProduct.FreeScreenCapture.UrlHome(code), CommProduct.ScreenCapturePro.UrlHome(code))
+        Next
+        Assert.Equal("Zenvitor Správce Telefonu", CommProduct.ZenvitorPhoneManager.Name("Czech"))
+        Assert.Equal(CommProduct.ZenvitorPhoneManager.Name("Czech"), CommProduct.ZenvitorPhoneManager.Name("cz"))
+    End Sub
+
     <Theory>
     <InlineData("French", "Copyright(C) {0} Zenvitor Ltd.  Tous droits réservés.")>
     <InlineData("hk", "Copyright(C) {0} Zenvitor Ltd.  版权所有.")>
