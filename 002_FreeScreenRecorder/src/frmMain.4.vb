@@ -110,7 +110,11 @@ Partial Public Class frmMain
                                 'SaveFileDialog to select output filename
                                 If Config.recAutoGenerateOutputFilename = False Then
                                     outputfile = Tools.getSaveFileName(Config.filterSaveRecordVideo, getAutoName(recordingType.video, False), "")
-                                    If outputfile = "" Then Exit Sub
+                                    If outputfile = "" Then
+                                        ' Save cancelled: bring back the window hidden above, as below.
+                                        If Config.generalMinimizeWhenRecording And Not hidedToTray Then AppActive()
+                                        Exit Sub
+                                    End If
                                 End If
 
                             Else

@@ -63,13 +63,26 @@ Public Class RecordingTests
                    Config.recShowBoundary = True
                    Using marker As Form = ShowColor(New Rectangle(100, 100, 240, 200), Color.Lime)
                        ' Region: the selection is dragged inside the green window.
-                       Ui.Handle(Function(f) TypeOf f Is selectRecordRegion,
+                       Dim pickRegion = Sub() Ui.Handle(Function(f) TypeOf f Is selectRecordRegion,
                                  Sub(f)
                                      Dim drag = Sub(name As String, x As Integer, y As Integer) f.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
                                      drag("OnMouseDown", 120, 110)
                                      drag("OnMouseMove", 220, 190)
                                      drag("OnMouseUp", 220, 190)
                                  End Sub)
+                       ' Asked for a name after the pick, a cancel starts nothing and brings back the hidden window.
+                       Config.generalMinimizeWhenRecording = True
+                       Config.recAutoGenerateOutputFilename = False
+                       pickRegion()
+                       Dim saveAsked = Ui.Answer(Function(f) f.GetType().Name = "DialogForm", DialogResult.Cancel)
+                       main.toolRegion.PerformClick()
+                       Config.recAutoGenerateOutputFilename = True
+                       Config.generalMinimizeWhenRecording = False
+                       Assert.NotNull(saveAsked())
+                       Assert.True(main.Visible)
+                       Assert.Equal(ScreenRecording.recordingStatus.Stopped, ScreenRecording.Status)
+
+                       pickRegion()
                        main.toolRegion.PerformClick()
                        ' The picture changes inside the border while it is recorded.
                        Assert.True(Ui.WaitFor(Function() ScreenRecording.Status = ScreenRecording.recordingStatus.Started, 5))
