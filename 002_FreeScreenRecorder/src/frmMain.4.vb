@@ -678,8 +678,8 @@ Capture:
             If m.Msg = WM_NCHITTEST Then
                 Dim flag = True
                 If flag Then
-                    ' Retrieve the cursor position  
-                    Dim pointcursor As Point = New Point((CInt(m.LParam) And 65535), CInt(m.LParam) >> 16 And 65535)
+                    ' Retrieve the cursor position; both words are signed, negative left of or above the primary screen
+                    Dim pointcursor As Point = New Point(CInt(m.LParam.ToInt64() << 48 >> 48), CInt(m.LParam.ToInt64() << 32 >> 48))
 
                     'Convert the cursor position to a position relative to the upper left corner of the form  
                     pointcursor = Me.PointToClient(pointcursor)
