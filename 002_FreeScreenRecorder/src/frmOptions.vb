@@ -769,14 +769,14 @@ Public Class frmOptions
                 .InitRecordingSystem()
                 .SetRecordingMode(AudioSoundRecorder.enumRecordingModes.enumRecordModeCreateWav)
                 .EncodeFormatForRecording = AudioSoundRecorder.enumEncodingFormats.enumFormatWAV
-                ' Bars are created only when both labels are visible. Their positions come from
-                ' the hidden labels.
+                ' Bars are created only when both labels are visible, and only by the first test;
+                ' later tests reuse them. Their positions come from the hidden labels.
                 If labelVuMeterLeft.Visible And labelVuMeterRight.Visible Then
                     .DisplayVUMeter.Create(IntPtr.Zero)
                     .DisplayVUMeter.ZoomPerc = 500S
                     .DisplayVUMeter.HasPeaks = True
-                    m_hWndVuMeterLeft = CreateVuMeter(labelVuMeterLeft)
-                    m_hWndVuMeterRight = CreateVuMeter(labelVuMeterRight)
+                    If m_hWndVuMeterLeft = IntPtr.Zero Then m_hWndVuMeterLeft = CreateVuMeter(labelVuMeterLeft)
+                    If m_hWndVuMeterRight = IntPtr.Zero Then m_hWndVuMeterRight = CreateVuMeter(labelVuMeterRight)
 
                     .DisplayVUMeter.Show(True)  'Show the recording VU Meter
                 End If

@@ -20,10 +20,11 @@ Public Class OptionsTests
     End Sub
 
     ''' <summary>Opens Tools ▸ Options, sets the frame rate and the Start hotkey's key, and leaves with OK or Cancel.</summary>
-    Private Shared Sub ChangeOptions(ByVal main As frmMain, ByVal ok As Boolean, ByVal frameRate As String, ByVal startKey As String)
+    Private Shared Sub ChangeOptions(ByVal main As frmMain, ByVal ok As Boolean, ByVal frameRate As String, ByVal startKey As String, Optional ByVal first As Action(Of frmOptions) = Nothing)
         Ui.Handle(Function(f) TypeOf f Is frmOptions,
                   Sub(f)
                       Dim options As frmOptions = DirectCast(f, frmOptions)
+                      If first IsNot Nothing Then first(options)
                       options.cbVideoFPS.Text = frameRate
                       options.listboxHotkeyLists.SelectedIndex = 0
                       options.KeyComboBox.SelectedItem = startKey
@@ -46,7 +47,17 @@ Public Class OptionsTests
                    Config.recCaptureAreaType = ScreenRecording.recordingAreaType.FullScreen
                    Config.SaveConfig()
                    Dim before As String = File.ReadAllText(Config.fileConfig)
-                   ChangeOptions(main, False, "30", "F7")
+                   ' A second sound test shows the meter bars of the first, not a new pair.
+                   Dim bars As Integer
+                   ChangeOptions(main, False, "30", "F7",
+                                 Sub(options)
+                                     options.tabControl.SelectedTab = options.tabRecording
+                                     For i As Integer = 1 To 4
+                                         options.btnTestDeviceSound.PerformClick()
+                                     Next
+                                     bars = options.gRecordingAudioSource.Controls.OfType(Of ProgressBar)().Count()
+                                 End Sub)
+                   Assert.Equal(2, bars)
                    Assert.Equal(before, File.ReadAllText(Config.fileConfig))
                    Try
                        ChangeOptions(main, True, "30", "F7")
