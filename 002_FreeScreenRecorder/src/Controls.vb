@@ -6,7 +6,7 @@ Imports System.IO
 ''' buttons over ContainerPanel, which holds the window's content. Dragging the title bar moves
 ''' ContainForm.
 ''' </summary>
-Public Class p
+Public Class WindowFrame
     Inherits UserControl
 
     Public Event eventHelp()

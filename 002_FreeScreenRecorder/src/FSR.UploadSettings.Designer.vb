@@ -48,7 +48,7 @@ Partial Class frmUploadSettings
         Me.txtServerURL = New System.Windows.Forms.TextBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
-        Me.p = New FreeScreenRecorder.p()
+        Me.p = New FreeScreenRecorder.WindowFrame()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.pContent.SuspendLayout()
         Me.tabControl.SuspendLayout()
@@ -388,7 +388,7 @@ Partial Class frmUploadSettings
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents p As FreeScreenRecorder.p
+    Friend WithEvents p As FreeScreenRecorder.WindowFrame
     Friend WithEvents pContent As FreeScreenRecorder.myPanel
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button

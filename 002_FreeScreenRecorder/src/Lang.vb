@@ -132,7 +132,7 @@ Public Class Lang
         End Sub
 
         ''' <summary>Puts a box right after its label.</summary>
-        Public Shared Sub n(ByVal label As Control, ByVal box As Control)
+        Public Shared Sub AlignAfterLabel(ByVal label As Control, ByVal box As Control)
             box.Left = label.Right + Gap
         End Sub
     End Class

@@ -34,4 +34,4 @@ Public Class SystemOperation
 End Class
 
 ''' <summary>What a hotkey asks frmMain to do; frmMain runs it on its own thread.</summary>
-Public Delegate Sub delegateDoSomething(ByVal type As Var.hotkeyType)
+Public Delegate Sub delegateHotkeyAction(ByVal type As Var.hotkeyType)

@@ -238,5 +238,5 @@ Partial Public Class frmMain
     Private crossIcon As Boolean = False
 
 
-    Private DoSomething As New delegateDoSomething(AddressOf Do_Something)
+    Private hotkeyAction As New delegateHotkeyAction(AddressOf RunHotkeyAction)
 End Class

@@ -6,7 +6,7 @@ Partial Public Class frmMain
         Tools.Open(App.urlSupport)
     End Sub
 
-    Private Sub pevents_eventHelp()
+    Private Sub p_eventHelp()
         Tools.Open(App.urlSupport)
     End Sub
 

@@ -91,7 +91,7 @@ Partial Public Class frmMain
 
         Lang.Layout.Align2RightWindow(Me, Me.btnOpen, Me.btnBrowse)
 
-        Lang.Layout.n(Me.lblOutput, Me.txtOuput)
+        Lang.Layout.AlignAfterLabel(Me.lblOutput, Me.txtOuput)
 
         ' Computed last, once btnBrowse is aligned, so the box stretches up to it with a gap of
         ' HTLEFT.
@@ -327,7 +327,7 @@ Partial Public Class frmMain
             AddHandler Me.toolDVDCreater.Click, AddressOf toolDVDCreaterlClick
             AddHandler Me.toolFreeAudioRecorder.Click, AddressOf toolFreeAudioRecorderClick
             AddHandler Me.toolOnlineHelp.Click, AddressOf toolOnlineHelpClick
-            AddHandler Me.p.eventHelp, AddressOf pevents_eventHelp
+            AddHandler Me.p.eventHelp, AddressOf p_eventHelp
             AddHandler Me.toolCaptureCursor.Click, AddressOf toolCaptureCursorClick
             AddHandler Me.toolHideMeWhenScreenshot.Click, AddressOf toolHideMeWhenScreenshotClick
 

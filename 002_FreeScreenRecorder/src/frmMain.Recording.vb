@@ -112,11 +112,11 @@ Partial Public Class frmMain
 
     Private Sub hotkeyManagerHotkeyPressed(ByVal id As UInteger)
         If _allHotkeys Is Nothing OrElse Not _allHotkeys.ContainsKey(id) Then Return
-        BeginInvoke(DoSomething, [Enum].Parse(GetType(Var.hotkeyType), _allHotkeys(id)))
+        BeginInvoke(hotkeyAction, [Enum].Parse(GetType(Var.hotkeyType), _allHotkeys(id)))
     End Sub
 
     ''' <summary>Runs a hotkey's action.</summary>
-    Private Sub Do_Something(ByVal type As Var.hotkeyType)
+    Private Sub RunHotkeyAction(ByVal type As Var.hotkeyType)
         Try
             Select Case type
                 Case Var.hotkeyType.RecordingStart

@@ -31,7 +31,7 @@ Partial Class frmMain
         Me.TimerScheduleTasks = New System.Windows.Forms.Timer(Me.components)
         Me.TimerScheduleTasksDuration = New System.Windows.Forms.Timer(Me.components)
         Me.timerReg = New System.Windows.Forms.Timer(Me.components)
-        Me.p = New FreeScreenRecorder.p()
+        Me.p = New FreeScreenRecorder.WindowFrame()
         Me.pBackground = New System.Windows.Forms.Panel()
         Me.pContent = New System.Windows.Forms.Panel()
         Me.editbox = New System.Windows.Forms.TextBox()

@@ -26,7 +26,7 @@ Partial Public Class frmMain
     Friend WithEvents toolstripLine2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents toolScreenshot As System.Windows.Forms.ToolStripSplitButton
     Friend WithEvents toolCaptureCursor As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents p As p
+    Friend WithEvents p As WindowFrame
     Friend WithEvents pBackground As System.Windows.Forms.Panel
     Friend WithEvents pContent As System.Windows.Forms.Panel
     Friend WithEvents pToolbar As System.Windows.Forms.Panel

@@ -25,7 +25,7 @@ Partial Class frmOptions
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmOptions))
         Me.imaglistTestButton = New System.Windows.Forms.ImageList(Me.components)
-        Me.p = New FreeScreenRecorder.p()
+        Me.p = New FreeScreenRecorder.WindowFrame()
         Me.pBackground = New System.Windows.Forms.Panel()
         Me.btnResetDialogWarnings = New System.Windows.Forms.Button()
         Me.pContent = New FreeScreenRecorder.myPanel()
@@ -962,7 +962,7 @@ Partial Class frmOptions
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents p As p
+    Friend WithEvents p As WindowFrame
     Friend WithEvents pBackground As System.Windows.Forms.Panel
     Friend WithEvents tabControl As System.Windows.Forms.TabControl
     Friend WithEvents tabGeneral As System.Windows.Forms.TabPage
