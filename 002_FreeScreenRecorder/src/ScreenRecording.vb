@@ -31,7 +31,7 @@ Public Class ScreenRecording
     End Enum
 
     ''' <summary>Width of the line frmRegionBox draws around the recorded region.</summary>
-    Public Const RegionBolderWidth As Integer = 2
+    Public Const RegionBorderWidth As Integer = 2
 
     ''' <summary>Seconds an unregistered copy may record before eventUnregTimeOut ends the recording.</summary>
     Public Shared unregLimitSeconds As Integer = 180

@@ -74,7 +74,7 @@ Public Class Tools
     End Function
 
     ''' <summary>Opens Windows' sound settings (there is none elsewhere; the failure is logged).</summary>
-    Public Shared Sub OpenSystemAudioControlPanl()
+    Public Shared Sub OpenSystemAudioControlPanel()
         Try
             Process.Start("control.exe", "mmsys.cpl,,1")
         Catch ex As Exception

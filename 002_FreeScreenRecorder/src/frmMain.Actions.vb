@@ -235,8 +235,8 @@ Capture:
                         ' Grows the rect by the border on every side so the control bar sits
                         ' outside the boundary line. For example, with a border width of 2,
                         ' (100,100,640,480) becomes (98,98,644,484).
-                        rectAroundControl.Location -= New Point(RegionBolderWidth, RegionBolderWidth)
-                        rectAroundControl.Size += New Size(RegionBolderWidth * 2, RegionBolderWidth * 2)
+                        rectAroundControl.Location -= New Point(RegionBorderWidth, RegionBorderWidth)
+                        rectAroundControl.Size += New Size(RegionBorderWidth * 2, RegionBorderWidth * 2)
 
                         ScreenRecording.ShowControlBar(rectAroundControl, frmControlBar)
 
@@ -289,8 +289,8 @@ Capture:
 
                 'refresh rect include borderline
                 Dim rectAroundControl As Rectangle = rect
-                rectAroundControl.Location -= New Point(RegionBolderWidth, RegionBolderWidth)
-                rectAroundControl.Size += New Size(RegionBolderWidth * 2, RegionBolderWidth * 2)
+                rectAroundControl.Location -= New Point(RegionBorderWidth, RegionBorderWidth)
+                rectAroundControl.Size += New Size(RegionBorderWidth * 2, RegionBorderWidth * 2)
 
                 ScreenRecording.ShowControlBar(rectAroundControl, frmControlBar)
 
@@ -415,7 +415,7 @@ Capture:
         frmScheduleTask.ShowDialog()
         ' Refresh after the modal dialog closes so the status shows any task just created or
         ' changed.
-        RefreshScheduleTaskStauts()
+        RefreshScheduleTaskStatus()
     End Sub
 
 #End Region

@@ -42,7 +42,7 @@ Partial Public Class frmMain
         Tools.Open(App.OnlineVideoDownloaderUrl)
     End Sub
 
-    Private Sub toolDVDCreaterlClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub toolDVDCreaterClick(ByVal sender As Object, ByVal e As EventArgs)
         Tools.Open(App.DVDCreaterUrl)
     End Sub
 

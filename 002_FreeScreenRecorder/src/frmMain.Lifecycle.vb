@@ -107,7 +107,7 @@ Partial Public Class frmMain
         Me.menuOpenFolder.Text = Lang.btnOpenFolder
         Me.menuVideoEditor.Text = String.Concat(Lang.btnVideoEdit, "...")
 
-        RefreshScheduleTaskStauts()
+        RefreshScheduleTaskStatus()
         LoadShareToConfig()
         Me.toolAudioRecorderPro.Text = App.AudioRecorderProName
 
@@ -324,7 +324,7 @@ Partial Public Class frmMain
             AddHandler Me.toolFreeScreenCapture.Click, AddressOf toolFreeScreenCaptureClick
             AddHandler Me.toolScreenCapture.Click, AddressOf toolScreenCaptureClick
             AddHandler Me.toolVideoDownloader.Click, AddressOf toolVideoDownloaderClick
-            AddHandler Me.toolDVDCreater.Click, AddressOf toolDVDCreaterlClick
+            AddHandler Me.toolDVDCreater.Click, AddressOf toolDVDCreaterClick
             AddHandler Me.toolFreeAudioRecorder.Click, AddressOf toolFreeAudioRecorderClick
             AddHandler Me.toolOnlineHelp.Click, AddressOf toolOnlineHelpClick
             AddHandler Me.p.eventHelp, AddressOf p_eventHelp
@@ -356,7 +356,7 @@ Partial Public Class frmMain
             AddHandler Me.menuVideoEditor.Click, AddressOf menuVideoEditor_Click
             AddHandler Me.menuOpenFolder.Click, AddressOf menuOpenFolder_Click
             AddHandler Me.menuSelectAll.Click, AddressOf menuSelectAll_Click
-            AddHandler Me.toolUploadToServer.Click, AddressOf toolUploadToSever_Click
+            AddHandler Me.toolUploadToServer.Click, AddressOf toolUploadToServer_Click
             AddHandler Me.toolUploadToYouTube.Click, AddressOf toolUploadToYouTube_Click
             AddHandler Me.toolUploadSettings.Click, AddressOf toolUploadSettings_Click
 

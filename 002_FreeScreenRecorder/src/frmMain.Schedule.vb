@@ -14,7 +14,7 @@ Partial Public Class frmMain
     ''' Finds the task that starts next (ScheduleTask_Closest, due in DateDiff_Closest seconds) and
     ''' shows it in llScheduleTaskInfo. While a task runs, it stays the closest one.
     ''' </summary>
-    Private Sub RefreshScheduleTaskStauts()
+    Private Sub RefreshScheduleTaskStatus()
         Try
             If TimerScheduleTasksDuration.Enabled Then Return
             ScheduleTask_Closest = Nothing
@@ -39,7 +39,7 @@ Partial Public Class frmMain
     ''' <summary>Starts the closest task once its time has come, when no other recording runs.</summary>
     Private Sub TimerScheduleTasks_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TimerScheduleTasks.Tick
         Try
-            RefreshScheduleTaskStauts()
+            RefreshScheduleTaskStatus()
             If TimerScheduleTasksDuration.Enabled OrElse ScheduleTask_Closest Is Nothing OrElse DateDiff_Closest > 0 Then Return
             If ScreenRecording.Status <> ScreenRecording.recordingStatus.Stopped Then Return
             Tools.log("Schedule task: " & ScheduleTask_Closest.name)
@@ -73,7 +73,7 @@ Partial Public Class frmMain
             Dim task As ScheduleTasks.clsTasks = ScheduleTask_Closest
             If Not ScheduleTasks.TaskRunEnded(task, Now, stoppedByUser) Then ScheduleTasks.Tasks.Remove(task)
             ScheduleTasks.SaveTask()
-            RefreshScheduleTaskStauts()
+            RefreshScheduleTaskStatus()
             ' TaskRunEnded sets repeatedCount back to 0 when no repeat follows.
             If task.shutdown AndAlso task.repeatedCount = 0 Then
                 needShutdownComputer = True

@@ -18,7 +18,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub toolUploadToSever_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub toolUploadToServer_Click(ByVal sender As Object, ByVal e As EventArgs)
         UploadSelected(UploadType.Server)
     End Sub
 

@@ -655,7 +655,7 @@ Public Class frmOptions
         InitRecordingAudioFormat()
     End Sub
     Private Sub llOpenSoundDialog_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llOpenSoundDialog.LinkClicked
-        Tools.OpenSystemAudioControlPanl()
+        Tools.OpenSystemAudioControlPanel()
     End Sub
 #End Region
 
@@ -712,7 +712,7 @@ Public Class frmOptions
         ' test uses asr at a time.
         If Me.btnTestSystemSound.ImageIndex = 0 Then
             StopTest("deviceSound")
-            StarTest("systemSound")
+            StartTest("systemSound")
         Else
             StopTest("systemSound")
         End If
@@ -721,7 +721,7 @@ Public Class frmOptions
     Private Sub btnTestDeviceSound_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestDeviceSound.Click
         If Me.btnTestDeviceSound.ImageIndex = 0 Then
             StopTest("systemSound")
-            StarTest("deviceSound")
+            StartTest("deviceSound")
         Else
             StopTest("deviceSound")
         End If
@@ -756,7 +756,7 @@ Public Class frmOptions
             Tools.log(ex.ToString)
         End Try
     End Sub
-    Private Sub StarTest(ByVal type As String)
+    Private Sub StartTest(ByVal type As String)
         ' On XP the bars are shown only for the microphone test, so the system sound test creates
         ' no bars there.
         labelVuMeterLeft.Visible = (Not Tools.isXP()) Or (type = "deviceSound")

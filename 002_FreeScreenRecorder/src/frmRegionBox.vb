@@ -6,7 +6,7 @@
 Public Class frmRegionBox
     Inherits Form
 
-    Private Const w As Integer = ScreenRecording.RegionBolderWidth
+    Private Const w As Integer = ScreenRecording.RegionBorderWidth
     ''' <summary>The bottom, left and right sides; this window is the top one.</summary>
     Private ReadOnly sides As New List(Of frmRegionBox)
 
