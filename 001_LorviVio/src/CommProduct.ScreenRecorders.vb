@@ -403,9 +403,4 @@ Partial Public Class CommProduct
         End Function
     End Class
 
-
-    Partial Public Class FreeAudioRecorder
-
-    End Class
-
 End Class

@@ -132,11 +132,11 @@ Partial Public Class CommProduct
                 ElseIf AffiliateName.Trim() = "" Then
                 Else
                     strResult = String.Format("{0}?{1}&v={2}", strResult, AffiliateName, versionNumber)
-                    ' The link built above goes through tools.UrlEncode before becoming PATH,
+                    ' The link built above goes through Tools.UrlEncode before becoming PATH,
                     ' because its own "?" and "&" would otherwise be read as parameters of
                     ' this outer link. AffiliateID and AffiliateName are inserted here as
                     ' given.
-                    strResult = String.Format("https://secure.avangate.com/affiliate.php?ACCOUNT=YOUR_ACCOUNT_ID&AFFILIATE={0}&PATH={1}&AFFSRC={2}", AffiliateID, tools.UrlEncode(strResult), AffiliateName)
+                    strResult = String.Format("https://secure.avangate.com/affiliate.php?ACCOUNT=YOUR_ACCOUNT_ID&AFFILIATE={0}&PATH={1}&AFFSRC={2}", AffiliateID, Tools.UrlEncode(strResult), AffiliateName)
                 End If
             Catch ex As Exception
 

@@ -57,7 +57,7 @@ Partial Public Class CommProduct
         End Get
     End Property
 
-    Public Shared Function getSupportUrl(lang As String)
+    Public Shared Function getSupportUrl(lang As String) As String
         Select Case lang
             Case "French"
                 Return "http://www.zenvitor.fr/support"
@@ -440,8 +440,6 @@ Partial Public Class CommProduct
                     Return "Zenvitor Video Indirici"
                 Case "Hungarian"
                     Return "Zenvitor Videó Letöltő"
-                Case "Turkish"
-                    Return "Zenvitor Video Indirici"
                 Case "Greek"
                     Return "Λήψη Καταγραφή Βίντεο της Zenvitor"
                 Case "Czech"

@@ -58,7 +58,7 @@ Public Class App
         Get
             ' For Japanese, the web support address is replaced by a help file path under the
             ' program folder, not a URL.
-            Dim url As String = CStr(CommProduct.getSupportUrl(Config.appLanguage))
+            Dim url As String = CommProduct.getSupportUrl(Config.appLanguage)
             If Config.appLanguage = "Japanese" Then
                 url = String.Format("{0}\Help\ja\index.html", Application.StartupPath)
             End If
