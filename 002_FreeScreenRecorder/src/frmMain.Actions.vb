@@ -624,8 +624,6 @@ Capture:
         ' Tools.getRegionSize reads.
         Config.recAroundMouseSize = Tools.getRegionSize(sender.Text)
 
-        Config.recCaptureAreaType = recordingAreaType.AroundMouse
-
         toolRecord.PerformButtonClick()
     End Sub
 
@@ -676,41 +674,38 @@ Capture:
         MyBase.WndProc(m)
         Try
             If m.Msg = WM_NCHITTEST Then
-                Dim flag = True
-                If flag Then
-                    ' Retrieve the cursor position; both words are signed, negative left of or above the primary screen
-                    Dim pointcursor As Point = New Point(CInt(m.LParam.ToInt64() << 48 >> 48), CInt(m.LParam.ToInt64() << 32 >> 48))
+                ' Retrieve the cursor position; both words are signed, negative left of or above the primary screen
+                Dim pointcursor As Point = New Point(CInt(m.LParam.ToInt64() << 48 >> 48), CInt(m.LParam.ToInt64() << 32 >> 48))
 
-                    'Convert the cursor position to a position relative to the upper left corner of the form  
-                    pointcursor = Me.PointToClient(pointcursor)
+                'Convert the cursor position to a position relative to the upper left corner of the form  
+                pointcursor = Me.PointToClient(pointcursor)
 
-                    'at the top of the form while the form is not maximized set result to the appropriate return code  
-                    If Not Me.WindowState = FormWindowState.Maximized Then
-                        ' space is the grab width in client pixels, and corners are tested before
-                        ' edges. For example, with a client height of 400 and space 5, the bottom
-                        ' edge zone is Y >= 395. A maximized window gets no resize zones.
-                        If pointcursor.X <= space Then
-                            If pointcursor.Y <= space Then
-                                m.Result = CType(HTTOPLEFT, IntPtr)
-                            ElseIf pointcursor.Y >= ClientSize.Height - space Then
-                                m.Result = CType(16, IntPtr)
-                            Else
-                                m.Result = CType(HTLEFT, IntPtr)
-                            End If
-                        ElseIf pointcursor.X >= ClientSize.Width - space Then
-                            If pointcursor.Y <= space Then
-                                m.Result = CType(HTTOPRIGHT, IntPtr)
-                            ElseIf pointcursor.Y >= ClientSize.Height - space Then
-                                m.Result = CType(HTBOTTOMRIGHT, IntPtr)
-                            Else
-                                m.Result = CType(HTRIGHT, IntPtr)
-                            End If
+                'at the top of the form while the form is not maximized set result to the appropriate return code  
+                If Not Me.WindowState = FormWindowState.Maximized Then
+                    ' space is the grab width in client pixels, and corners are tested before
+                    ' edges. For example, with a client height of 400 and space 10, the bottom
+                    ' edge zone is Y >= 390. A maximized window gets no resize zones.
+                    If pointcursor.X <= space Then
+                        If pointcursor.Y <= space Then
+                            m.Result = CType(HTTOPLEFT, IntPtr)
+                        ElseIf pointcursor.Y >= ClientSize.Height - space Then
+                            m.Result = CType(HTBOTTOMLEFT, IntPtr)
                         Else
-                            If pointcursor.Y <= space Then
-                                m.Result = CType(HTTOP, IntPtr)
-                            ElseIf pointcursor.Y >= ClientSize.Height - space Then
-                                m.Result = CType(HTBOTTOM, IntPtr)
-                            End If
+                            m.Result = CType(HTLEFT, IntPtr)
+                        End If
+                    ElseIf pointcursor.X >= ClientSize.Width - space Then
+                        If pointcursor.Y <= space Then
+                            m.Result = CType(HTTOPRIGHT, IntPtr)
+                        ElseIf pointcursor.Y >= ClientSize.Height - space Then
+                            m.Result = CType(HTBOTTOMRIGHT, IntPtr)
+                        Else
+                            m.Result = CType(HTRIGHT, IntPtr)
+                        End If
+                    Else
+                        If pointcursor.Y <= space Then
+                            m.Result = CType(HTTOP, IntPtr)
+                        ElseIf pointcursor.Y >= ClientSize.Height - space Then
+                            m.Result = CType(HTBOTTOM, IntPtr)
                         End If
                     End If
                 End If

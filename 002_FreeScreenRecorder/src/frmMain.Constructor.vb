@@ -8,7 +8,6 @@ Imports Google.YouTube
 Imports FreeScreenRecorder.VideoUploader
 Imports System.IO.Path
 Imports System.Web.HttpUtility
-Imports FreeScreenRecorder.WMP
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
@@ -28,7 +27,7 @@ Partial Public Class frmMain
             Dim parm As System.Windows.Forms.CreateParams = MyBase.CreateParams
             ' CS_DROPSHADOW is ORed into the existing class styles so that the styles the base
             ' form sets are kept.
-            parm.ClassStyle = (parm.ClassStyle) Or CS_DROPSHADOW
+            parm.ClassStyle = parm.ClassStyle Or CS_DROPSHADOW
             Return parm
         End Get
     End Property
@@ -232,7 +231,7 @@ Partial Public Class frmMain
         End Try
 
     End Sub
-    Private space As Integer = HTLEFT
+    Private space As Integer = 10
     Private task_running_seconds As Long = 0
     Private DateDiff_Closest As Long = Long.MaxValue
     Private crossIcon As Boolean = False

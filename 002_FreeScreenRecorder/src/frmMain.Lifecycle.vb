@@ -1,5 +1,4 @@
 Imports System.Runtime.InteropServices
-Imports ScreenRecorder.Define
 Imports Microsoft.Win32
 Imports System.Text
 Imports LorviVio
@@ -94,8 +93,8 @@ Partial Public Class frmMain
         Lang.Layout.AlignAfterLabel(Me.lblOutput, Me.txtOuput)
 
         ' Computed last, once btnBrowse is aligned, so the box stretches up to it with a gap of
-        ' HTLEFT.
-        Me.txtOuput.Width = Me.btnBrowse.Left - Me.txtOuput.Left - HTLEFT
+        ' 10 pixels.
+        Me.txtOuput.Width = Me.btnBrowse.Left - Me.txtOuput.Left - 10
         'Controls End
 
         Me.menuPlay.Text = Lang.btnPlay
@@ -202,12 +201,12 @@ Partial Public Class frmMain
                                 ' v is compared as a number, so a non-numeric value throws and
                                 ' ends argument processing. Only 2 (full screen) and 0 (region)
                                 ' open a recording window; any other number is ignored.
-                                If v = 2 Then 'full screen
+                                If v = ScreenRecording.recordingAreaType.FullScreen Then
                                     openRecordingWindow = True
                                     recordingType = ScreenRecording.recordingAreaType.FullScreen
                                 End If
 
-                                If v = 0 Then 'region
+                                If v = ScreenRecording.recordingAreaType.Region Then
                                     openRecordingWindow = True
                                     recordingType = ScreenRecording.recordingAreaType.Region
                                 End If
@@ -278,33 +277,33 @@ Partial Public Class frmMain
             ' from ScreenRecording event handlers on other threads then do not throw.
             System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
 
-            For Each oo In Me.toolRecord.DropDownItems
+            For Each item In Me.toolRecord.DropDownItems
                 ' Only real menu items get handlers; separators and other drop-down entries are
                 ' skipped.
-                If oo.GetType().FullName = "System.Windows.Forms.ToolStripMenuItem" Then
-                    AddHandler DirectCast(oo, ToolStripMenuItem).Click, AddressOf RecordItemClick
+                If item.GetType().FullName = "System.Windows.Forms.ToolStripMenuItem" Then
+                    AddHandler DirectCast(item, ToolStripMenuItem).Click, AddressOf RecordItemClick
                 End If
             Next
 
-            For Each oo In Me.toolAudio.DropDownItems
-                If oo.GetType().FullName = "System.Windows.Forms.ToolStripMenuItem" Then
+            For Each item In Me.toolAudio.DropDownItems
+                If item.GetType().FullName = "System.Windows.Forms.ToolStripMenuItem" Then
                     ' On XP the images are scaled to fit the item; elsewhere they are drawn at
                     ' their own size.
                     If Tools.isXP() Then
-                        DirectCast(oo, ToolStripMenuItem).ImageScaling = ToolStripItemImageScaling.SizeToFit
+                        DirectCast(item, ToolStripMenuItem).ImageScaling = ToolStripItemImageScaling.SizeToFit
                     Else
-                        DirectCast(oo, ToolStripMenuItem).ImageScaling = ToolStripItemImageScaling.None
+                        DirectCast(item, ToolStripMenuItem).ImageScaling = ToolStripItemImageScaling.None
                     End If
-                    AddHandler DirectCast(oo, ToolStripMenuItem).Click, AddressOf audioInputItemClick
+                    AddHandler DirectCast(item, ToolStripMenuItem).Click, AddressOf audioInputItemClick
                 End If
             Next
 
-            For Each oo In Me.toolScreenshot.DropDownItems
-                If oo.GetType().FullName = "System.Windows.Forms.ToolStripMenuItem" Then
+            For Each item In Me.toolScreenshot.DropDownItems
+                If item.GetType().FullName = "System.Windows.Forms.ToolStripMenuItem" Then
                     If Tools.isXP() Then
-                        DirectCast(oo, ToolStripMenuItem).ImageScaling = ToolStripItemImageScaling.SizeToFit
+                        DirectCast(item, ToolStripMenuItem).ImageScaling = ToolStripItemImageScaling.SizeToFit
                     Else
-                        DirectCast(oo, ToolStripMenuItem).ImageScaling = ToolStripItemImageScaling.None
+                        DirectCast(item, ToolStripMenuItem).ImageScaling = ToolStripItemImageScaling.None
                     End If
                 End If
             Next
@@ -540,7 +539,7 @@ Partial Public Class frmMain
             ' silent, though hidedToTray is still set each time.
             If Not showedBalloonTip Then
                 showedBalloonTip = True
-                TrayIcon.ShowBalloonTip(1000, App.Name, (Lang.commIsStillRunning.Replace("[#AppName#]", App.Name)), ToolTipIcon.None)
+                TrayIcon.ShowBalloonTip(1000, App.Name, Lang.commIsStillRunning.Replace("[#AppName#]", App.Name), ToolTipIcon.None)
             End If
         Catch ex As Exception
             Tools.log(ex.ToString)
