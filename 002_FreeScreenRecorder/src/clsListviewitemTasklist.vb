@@ -7,11 +7,9 @@ Public Class clsListviewitemTasklist
     Public Sub New(cTask As ScheduleTasks.clsTasks)
         Task = cTask
         Text = cTask.name
-        Dim sTime As String = cTask.start_time.ToString()
         If cTask.daily Then
             ' Daily tasks show only the time of day. The date part of start_time is dropped.
-            Dim stemp As String = Lang.scheduleAtTimeEveryDay.Replace("[#Time#]", cTask.start_time.ToLongTimeString())
-            SubItems.Add(stemp)
+            SubItems.Add(Lang.scheduleAtTimeEveryDay.Replace("[#Time#]", cTask.start_time.ToLongTimeString()))
         Else
             SubItems.Add(cTask.start_time.ToString())
         End If
@@ -49,12 +47,11 @@ Public Class clsListviewitemTasklist
         End If
         If cTask.daily Then
             Dim weeksOn As String = ""
-            Dim weeksDefault As String() = {"Sunday", "Monday", "Tuesday", "Wednesday", "Thursday", "Friday", "Saturday"}
-            Dim weeks As String() = weeksDefault
-            Dim stemp As String() = Lang.scheduleWeeks.Split(New Char() {","c})
+            Dim weeks As String() = {"Sunday", "Monday", "Tuesday", "Wednesday", "Thursday", "Friday", "Saturday"}
+            Dim translatedWeeks As String() = Lang.scheduleWeeks.Split(New Char() {","c})
             ' A translation is used only when it has exactly seven comma-separated names.
             ' Otherwise English is used, with Sunday at index 0.
-            If stemp.Length = 7 Then weeks = stemp
+            If translatedWeeks.Length = 7 Then weeks = translatedWeeks
             For Each sweek As String In cTask.weeksOn
                 ' Each entry must parse as 0 to 6; any other value throws here.
                 weeksOn &= weeks(CInt(sweek)).Trim() & ", "

@@ -1,7 +1,7 @@
 Option Explicit On
 
 Public Class frmOptions
-#Region "DllImport function "
+#Region "constants "
     Private Const CS_DROPSHADOW As Integer = &H20000
 #End Region
 
@@ -158,7 +158,7 @@ Public Class frmOptions
             'init combobox keycombobox
             With KeyComboBox
                 .Items.Clear()
-                Dim keys As [String]() = Tools.GetAllValidKeys()
+                Dim keys As String() = Tools.GetAllValidKeys()
                 For Each k As String In keys
                     .Items.Add(k)
                 Next
@@ -280,17 +280,17 @@ Public Class frmOptions
     Private Sub cbEnableHotKey_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbEnableHotKey.CheckedChanged
         gHotkey.Enabled = cbEnableHotKey.Checked
     End Sub
-    Private Sub cbAudioRepeater_Buffers_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSyncBuffers.ValueChanged
+    Private Sub nudSyncBuffers_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSyncBuffers.ValueChanged
         If init Then Return
         Config.generalAudioRepeaterBuffers = Convert.ToInt32(nudSyncBuffers.Value)
     End Sub
-    Private Sub nudAudioRepeater_TotalBuffer_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSyncTotalBuffer.ValueChanged
+    Private Sub nudSyncTotalBuffer_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSyncTotalBuffer.ValueChanged
         If init Then Return
         Config.generalAudioRepeaterTotalBuffer = Convert.ToInt32(nudSyncTotalBuffer.Value)
     End Sub
 #End Region
 
-#Region "page 1 flat tabl open sound cpl "
+#Region "page 1 events "
     Private Sub llHelpAudioRepeater_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llHelpAudioRepeater.LinkClicked
         ' "[#NewLine#]" in the language text marks line breaks.
         Tools.messageBox.ShowHelpMessageBox(Lang.recordAudioRepeaterTips.Replace("[#NewLine#]", vbCrLf), Me)
@@ -355,7 +355,7 @@ Public Class frmOptions
                 With Me.cmbVideoCodecs
                     .Items.Clear()
                     For k As Integer = 0 To ScreenRecordingWMVVideoCodecsCount - 1
-                        Dim VideoCodecName As String = CStr(ScreenRecording.ScreenCapturer.GetWMVVideoCodecName(k))
+                        Dim VideoCodecName As String = ScreenRecording.ScreenCapturer.GetWMVVideoCodecName(k)
                         ' The comparison is lower-cased, so any codec whose name contains "image"
                         ' in any case is left out.
                         If Not VideoCodecName.ToLower.Contains("image") Then
@@ -500,7 +500,7 @@ Public Class frmOptions
                     With Me.cmbAudioCodecs
                         .Items.Clear()
                         For k As Integer = 0 To ScreenRecordingWMVAudioCodecsCount - 1
-                            Dim AudioCodecName As String = CStr(ScreenRecording.ScreenCapturer.GetWMVAudioCodecName(k))
+                            Dim AudioCodecName As String = ScreenRecording.ScreenCapturer.GetWMVAudioCodecName(k)
                             .Items.Add(AudioCodecName)
                         Next
                         ' A saved index outside the codec list throws here. The catch logs it, and
@@ -528,14 +528,13 @@ Public Class frmOptions
                     .BeginUpdate()
                     .Items.Clear()
                     For k As Integer = 0 To ScreenRecording.ScreenCapturer.WMVAudioFormatCount - 1
-                        Dim AudioCodecFormatDescription As String = CStr(ScreenRecording.ScreenCapturer.GetWMVAudioFormatDescription(k))
+                        Dim AudioCodecFormatDescription As String = ScreenRecording.ScreenCapturer.GetWMVAudioFormatDescription(k)
                         .Items.Add(AudioCodecFormatDescription)
                         ' For a codec other than the saved one, select a format whose description
                         ' starts with "256". The loop keeps going, so the last such match wins.
                         If Config.recAudioCodecInt <> Me.cmbAudioCodecs.SelectedIndex Then
-                            Dim defaultAudioCodecFormatDescription As String = ScreenRecording.ScreenCapturer.GetWMVAudioFormatDescription(k)
-                            If defaultAudioCodecFormatDescription.StartsWith("256") Then
-                                .SelectedItem = defaultAudioCodecFormatDescription
+                            If AudioCodecFormatDescription.StartsWith("256") Then
+                                .SelectedItem = AudioCodecFormatDescription
                             End If
                         End If
                     Next
@@ -650,7 +649,7 @@ Public Class frmOptions
     ''' During loading InitRecordingAudioCodec fills the formats itself, so the event is ignored
     ''' then.
     ''' </summary>
-    Private Sub cmbWmvAudioCodecs_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAudioCodecs.SelectedIndexChanged
+    Private Sub cmbAudioCodecs_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAudioCodecs.SelectedIndexChanged
         If init Then Return
         InitRecordingAudioFormat()
     End Sub
@@ -675,8 +674,7 @@ Public Class frmOptions
     ''' </summary>
     Private Function CreateVuMeter(ByVal ctrlPosition As Label) As IntPtr
         Try
-            Dim hWndVuMeter As IntPtr = Nothing
-            hWndVuMeter = asr.GraphicBarsManager.Create(Me.gRecordingAudioSource.Handle, ctrlPosition.Left, ctrlPosition.Top, ctrlPosition.Width, ctrlPosition.Height)
+            Dim hWndVuMeter As IntPtr = asr.GraphicBarsManager.Create(Me.gRecordingAudioSource.Handle, ctrlPosition.Left, ctrlPosition.Top, ctrlPosition.Width, ctrlPosition.Height)
             ' The bars are scaled from 0 to 32767, and the peak values from VUMeterValueChange are
             ' drawn against that range.
             asr.GraphicBarsManager.SetRange(hWndVuMeter, 0, 32767)
@@ -708,9 +706,9 @@ Public Class frmOptions
     End Sub
 
     Private Sub btnTestSystemSound_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestSystemSound.Click
-        ' Image index 0 means no test is running. The other test is stopped first, so only one
+        ' The Playing image means no test is running. The other test is stopped first, so only one
         ' test uses asr at a time.
-        If Me.btnTestSystemSound.ImageIndex = 0 Then
+        If Me.btnTestSystemSound.ImageIndex = CInt(testImageStatus.Playing) Then
             StopTest("deviceSound")
             StartTest("systemSound")
         Else
@@ -719,7 +717,7 @@ Public Class frmOptions
     End Sub
 
     Private Sub btnTestDeviceSound_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestDeviceSound.Click
-        If Me.btnTestDeviceSound.ImageIndex = 0 Then
+        If Me.btnTestDeviceSound.ImageIndex = CInt(testImageStatus.Playing) Then
             StopTest("systemSound")
             StartTest("deviceSound")
         Else
@@ -780,7 +778,6 @@ Public Class frmOptions
 
                     .DisplayVUMeter.Show(True)  'Show the recording VU Meter
                 End If
-                Dim rc As AudioSoundRecorder.enumErrorCodes = 0     'Common used variable for errors catching
                 Select Case type
                     Case "deviceSound"
                         Me.cmbRecordingDevice.Enabled = False
@@ -789,7 +786,7 @@ Public Class frmOptions
                         ' The IDs are narrowed to Short. A value outside -32768..32767 throws
                         ' OverflowException, the catch logs it, and the button icon is not
                         ' switched.
-                        rc = CType(.StartFromDirectSoundDevice(CType(ScreenRecording.CoreAudio.RecordingDevice.MicrophoneID, Short), CType(ScreenRecording.CoreAudio.RecordingDevice.MicrophoneChannelID, Short), ""), AudioSoundRecorder.enumErrorCodes)
+                        .StartFromDirectSoundDevice(CType(ScreenRecording.CoreAudio.RecordingDevice.MicrophoneID, Short), CType(ScreenRecording.CoreAudio.RecordingDevice.MicrophoneChannelID, Short), "")
                         btnTestDeviceSound.ImageIndex = CInt(testImageStatus.Stopped)
                     Case "systemSound"
                         Me.cmbPlaybackDevice.Enabled = False
@@ -797,7 +794,7 @@ Public Class frmOptions
                         ScreenRecording.CoreAudio.Start(0)
                         ' System sound is captured through the virtual recording device. A test
                         ' sound is played so the meter has something to show.
-                        rc = CType(.StartFromDirectSoundDevice(CType(ScreenRecording.CoreAudio.RecordingDevice.VirtualRecordingDevice_ID, Short), CType(ScreenRecording.CoreAudio.RecordingDevice.VirtualRecordingDevice_Channel_ID, Short), ""), AudioSoundRecorder.enumErrorCodes)
+                        .StartFromDirectSoundDevice(CType(ScreenRecording.CoreAudio.RecordingDevice.VirtualRecordingDevice_ID, Short), CType(ScreenRecording.CoreAudio.RecordingDevice.VirtualRecordingDevice_Channel_ID, Short), "")
                         Tools.PlaySound.Test()
                         btnTestSystemSound.ImageIndex = CInt(testImageStatus.Stopped)
                 End Select
