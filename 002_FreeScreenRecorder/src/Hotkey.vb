@@ -61,7 +61,7 @@ Public Class HotkeyManager
 
     Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
         If m.Msg <> WM_KEYDOWN AndAlso m.Msg <> WM_SYSKEYDOWN Then Return False
-        Dim pressed As Keys = CType(CInt(m.WParam) And &HFFFF, Keys) Or Control.ModifierKeys
+        Dim pressed As Keys = (CType(CInt(m.WParam), Keys) And Keys.KeyCode) Or Control.ModifierKeys
         For Each pair In registered
             If pair.Value = pressed Then
                 RaiseEvent HotkeyPressed(pair.Key)
